@@ -1,0 +1,129 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class S00F_NhomKH
+    Inherits sys_InheritsForm.Template_4
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(S00F_NhomKH))
+        Me.g = New sg_Controls.sg_Grid()
+        Me.btnF4 = New System.Windows.Forms.Button()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.btnF5 = New System.Windows.Forms.Button()
+        CType(Me.g, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'g
+        '
+        Me.g.aaColNotNull = "MaNhom"
+        Me.g.AllowAddNew = True
+        Me.g.AllowDelete = True
+        Me.g.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Right) _
+            Or System.Windows.Forms.AnchorStyles.Left, System.Windows.Forms.AnchorStyles)
+        Me.g.BorderStyle = C1.Win.C1FlexGrid.Util.BaseControls.BorderStyleEnum.Flat
+        Me.g.ColumnInfo = resources.GetString("g.ColumnInfo")
+        Me.g.ExtendLastCol = True
+        Me.g.Font = New System.Drawing.Font("Arial", 10.0!)
+        Me.g.KeyActionEnter = C1.Win.C1FlexGrid.KeyActionEnum.MoveAcross
+        Me.g.KeyActionTab = C1.Win.C1FlexGrid.KeyActionEnum.MoveAcross
+        Me.g.Location = New System.Drawing.Point(9, 24)
+        Me.g.Name = "g"
+        Me.g.Rows.DefaultSize = 20
+        Me.g.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.Cell
+        Me.g.Size = New System.Drawing.Size(763, 503)
+        Me.g.StyleInfo = resources.GetString("g.StyleInfo")
+        Me.g.TabIndex = 43
+        '
+        'btnF4
+        '
+        Me.btnF4.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnF4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnF4.Image = CType(resources.GetObject("btnF4.Image"), System.Drawing.Image)
+        Me.btnF4.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnF4.Location = New System.Drawing.Point(554, 532)
+        Me.btnF4.Margin = New System.Windows.Forms.Padding(4)
+        Me.btnF4.Name = "btnF4"
+        Me.btnF4.Size = New System.Drawing.Size(64, 25)
+        Me.btnF4.TabIndex = 88
+        Me.btnF4.Text = "Lưu"
+        Me.btnF4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.ToolTip1.SetToolTip(Me.btnF4, "F4")
+        Me.btnF4.UseVisualStyleBackColor = True
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(13, 7)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(250, 16)
+        Me.Label1.TabIndex = 89
+        Me.Label1.Tag = "s"
+        Me.Label1.Text = "Nhập thông tin nhóm khách hàng vào lưới"
+        '
+        'ToolTip1
+        '
+        '
+        'btnF5
+        '
+        Me.btnF5.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnF5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnF5.Image = CType(resources.GetObject("btnF5.Image"), System.Drawing.Image)
+        Me.btnF5.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnF5.Location = New System.Drawing.Point(626, 532)
+        Me.btnF5.Margin = New System.Windows.Forms.Padding(4)
+        Me.btnF5.Name = "btnF5"
+        Me.btnF5.Size = New System.Drawing.Size(64, 25)
+        Me.btnF5.TabIndex = 90
+        Me.btnF5.Text = "Xoá"
+        Me.btnF5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.ToolTip1.SetToolTip(Me.btnF5, "F5")
+        Me.btnF5.UseVisualStyleBackColor = True
+        '
+        'S00F_NhomKH
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(784, 562)
+        Me.Controls.Add(Me.btnF5)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.btnF4)
+        Me.Controls.Add(Me.g)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.MaximizeBox = False
+        Me.Name = "S00F_NhomKH"
+        Me.Text = "NHOM KHACH HANG"
+        Me.Controls.SetChildIndex(Me.btnF1, 0)
+        Me.Controls.SetChildIndex(Me.btnF11, 0)
+        Me.Controls.SetChildIndex(Me.btnESC, 0)
+        Me.Controls.SetChildIndex(Me.g, 0)
+        Me.Controls.SetChildIndex(Me.btnF4, 0)
+        Me.Controls.SetChildIndex(Me.Label1, 0)
+        Me.Controls.SetChildIndex(Me.btnF5, 0)
+        CType(Me.g, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents g As sg_Controls.sg_Grid
+    Public WithEvents btnF4 As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Public WithEvents btnF5 As System.Windows.Forms.Button
+End Class

@@ -191,7 +191,7 @@ Public Class S00F_BK_HangHoa
     Private Sub GetList(Optional ByVal Type As Integer = 0)
         Try
             'Lay ds tu database
-            o.Add_NewCommand("S00S_GetList_HangHoa", sys_ConData.sys_ConData.cmdType.sp)
+            o.Add_NewCommand("S00S_GetList_HangHoa", sys_ConData.sys_ConData.cmdType.StoredProcedure)
             o.Add_MyParametersCommand("@MaHang", SqlDbType.NVarChar, strMaHang)
             o.Add_MyParametersCommand("@TenHang", SqlDbType.NVarChar, strTenHang)
             o.Add_MyParametersCommand("@NhomHang", SqlDbType.NVarChar, strNhomHang)

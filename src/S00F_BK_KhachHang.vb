@@ -209,7 +209,7 @@ Public Class S00F_BK_KhachHang
     End Sub
     Private Sub GetList(Optional ByVal Type As Integer = 0)
         Try
-            o.Add_NewCommand("S00S_GetList_KhachHang")
+            o.Add_NewCommand("S00S_GetList_KhachHang", sys_ConData.sys_ConData.cmdType.StoredProcedure)
             o.Add_MyParametersCommand("@TuNgay", SqlDbType.NVarChar, DateForSQL(dTuNgay))
             o.Add_MyParametersCommand("@DenNgay", SqlDbType.NVarChar, DateForSQL(dDenNgay))
             o.Add_MyParametersCommand("@MaKH", SqlDbType.NVarChar, strMaKH)

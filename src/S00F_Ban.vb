@@ -42,7 +42,7 @@ Public Class S00F_Ban
     End Sub
 
     Private Sub S00F_Ban_aaSaveFormatGrids(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.aaSaveFormatGrids
-        SaveFormatGrid(Me.gTable, "S00F_Ban.g")
+        SaveFormatGrid(Me.gTable, "S00F_Ban.gTable")
     End Sub
 
     Private Sub S00F_Ban_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -163,7 +163,7 @@ Public Class S00F_DKCongNoCT
 
     Private Sub GetData_CongNoCT()
         Try
-            o.Add_NewCommand("S00S_GetData_CongNoCT", sys_ConData.sys_ConData.cmdType.StoredProcedures)
+            o.Add_NewCommand("S00S_GetData_CongNoCT", sys_ConData.sys_ConData.cmdType.StoredProcedure)
             o.Add_MyParametersCommand("@lang", SqlDbType.NVarChar, lg)
             o.Add_MyParametersCommand("@LoaiCN", SqlDbType.NVarChar, cboLoaiCN.aaValueCode)
             dtInfo = o.ExecCommand_ReturnTable(o.Get_NewCommand)
@@ -218,7 +218,7 @@ Public Class S00F_DKCongNoCT
     Private Sub SaveData()
         Try
             o.BeginTransaction()
-            o.Add_NewCommand("SELECT * FROM S00T_DKCongNoCT", sys_ConData.sys_ConData.cmdType.TextCommand)
+            o.Add_NewCommand("SELECT * FROM S00T_DKCongNoCT", sys_ConData.sys_ConData.cmdType.Text)
             o.UpdateTable(o.Get_NewCommand, dtInfo)
             ' The counter is only advanced for a new line whose code came from the counter.
             ' Editing keeps the existing code.
@@ -247,7 +247,7 @@ Public Class S00F_DKCongNoCT
     Private Sub Delete(ByVal ID As Integer)
         Try
             o.BeginTransaction()
-            o.Add_NewCommand("delete S00T_DKCongNoCT where id=" & ID, sys_ConData.sys_ConData.cmdType.TextCommand)
+            o.Add_NewCommand("delete S00T_DKCongNoCT where id=" & ID, sys_ConData.sys_ConData.cmdType.Text)
             o.ExecCommand_NoReturn(o.Get_NewCommand)
             o.CommitTransaction()
         Catch ex As Exception

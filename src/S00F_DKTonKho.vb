@@ -158,7 +158,7 @@ Public Class S00F_DKTonKho
 
     Private Sub GetData_TonKho()
         Try
-            o.Add_NewCommand("S00S_GetData_TonKhoDK", sys_ConData.sys_ConData.cmdType.aCmdTypeStoreProcedure)
+            o.Add_NewCommand("S00S_GetData_TonKhoDK", sys_ConData.sys_ConData.cmdType.StoredProcedure)
             o.Add_MyParametersCommand("@lang", SqlDbType.NVarChar, lg)
 
             dtInfo = o.ExecCommand_ReturnTable(o.Get_NewCommand)
@@ -203,7 +203,7 @@ Public Class S00F_DKTonKho
     Private Sub SaveData()
         Try
             o.BeginTransaction()
-            o.Add_NewCommand("SELECT * FROM S00T_DKTonKho", sys_ConData.sys_ConData.cmdType.aCmdTypeText)
+            o.Add_NewCommand("SELECT * FROM S00T_DKTonKho", sys_ConData.sys_ConData.cmdType.Text)
             o.UpdateTable(o.Get_NewCommand, dtInfo)
             o.CommitTransaction()
         Catch ex As Exception
@@ -228,7 +228,7 @@ Public Class S00F_DKTonKho
     Private Sub Delete(ByVal ID As Integer)
         Try
             o.BeginTransaction()
-            o.Add_NewCommand("delete S00T_DKTonKho where id=" & ID, sys_ConData.sys_ConData.cmdType.aCmdTypeText)
+            o.Add_NewCommand("delete S00T_DKTonKho where id=" & ID, sys_ConData.sys_ConData.cmdType.Text)
             o.ExecCommand_NoReturn(o.Get_NewCommand)
             o.CommitTransaction()
         Catch ex As Exception

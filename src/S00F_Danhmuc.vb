@@ -5,10 +5,10 @@
 Public Class S00F_Danhmuc
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' S00F_KhachHang serves three buttons. Only the last argument tells them apart: 0 here for
-        ' Khách hàng, 1 for Nhà cung cấp, 2 for Nhân viên. Each click builds its own sys_ConData
+        ' S00F_KhachHang serves three buttons. Only the last argument tells them apart: "KH" here for
+        ' Khách hàng, "NCC" for Nhà cung cấp, "NV" for Nhân viên. Each click builds its own sys_ConData
         ' and sg_Sercurity instead of sharing one.
-        Dim frm As New S00F_KhachHang(New sys_ConData.sys_ConData, New sg_Sercurity.sg_Sercurity, "v", "admin", 0)
+        Dim frm As New S00F_KhachHang(New sys_ConData.sys_ConData, New sg_Sercurity.sg_Sercurity, "v", "admin", "KH")
         frm.Show()
     End Sub
 
@@ -38,9 +38,9 @@ Public Class S00F_Danhmuc
     End Sub
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
-        ' The list view takes the same arguments as S00F_KhachHang. The trailing 0 must match the
+        ' The list view takes the same arguments as S00F_KhachHang. The trailing "KH" must match the
         ' value Button1 passes, or this list shows a different group from the one edited there.
-        Dim frm As New S00F_BK_KhachHang(New sys_ConData.sys_ConData, New sg_Sercurity.sg_Sercurity, "v", "admin", 0)
+        Dim frm As New S00F_BK_KhachHang(New sys_ConData.sys_ConData, New sg_Sercurity.sg_Sercurity, "v", "admin", "KH")
         frm.Show()
     End Sub
 
@@ -69,7 +69,7 @@ Public Class S00F_Danhmuc
     End Sub
 
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
-        Dim frm As New S00F_HinhThucTT
+        Dim frm As New S00F_ThueSuat
         frm.Show()
     End Sub
 
@@ -124,27 +124,27 @@ Public Class S00F_Danhmuc
     End Sub
 
     Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button25.Click
-        ' The trailing 1 is the Nhà cung cấp case and must stay equal to the value in
+        ' The trailing "NCC" is the Nhà cung cấp case and must stay equal to the value in
         ' Button24_Click.
-        Dim frm As New S00F_KhachHang(New sys_ConData.sys_ConData, New sg_Sercurity.sg_Sercurity,"v" ,"admin" ,1)
+        Dim frm As New S00F_KhachHang(New sys_ConData.sys_ConData, New sg_Sercurity.sg_Sercurity,"v" ,"admin" ,"NCC")
         frm.Show()
     End Sub
 
     Private Sub Button27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button27.Click
-        ' The trailing 2 is the Nhân viên case and must stay equal to the value in Button26_Click.
-        Dim frm As New S00F_KhachHang(New sys_ConData.sys_ConData, New sg_Sercurity.sg_Sercurity,"v" ,"admin" ,2)
+        ' The trailing "NV" is the Nhân viên case and must stay equal to the value in Button26_Click.
+        Dim frm As New S00F_KhachHang(New sys_ConData.sys_ConData, New sg_Sercurity.sg_Sercurity,"v" ,"admin" ,"NV")
         frm.Show()
     End Sub
 
     Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
-        ' The trailing 1 lists the entries Button25 edits.
-        Dim frm As New S00F_BK_KhachHang(New sys_ConData.sys_ConData, New sg_Sercurity.sg_Sercurity,"v" ,"admin" ,1)
+        ' The trailing "NCC" lists the entries Button25 edits.
+        Dim frm As New S00F_BK_KhachHang(New sys_ConData.sys_ConData, New sg_Sercurity.sg_Sercurity,"v" ,"admin" ,"NCC")
         frm.Show()
     End Sub
 
     Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
-        ' The trailing 2 lists the entries Button27 edits.
-        Dim frm As New S00F_BK_KhachHang(New sys_ConData.sys_ConData, New sg_Sercurity.sg_Sercurity,"v" ,"admin" ,2)
+        ' The trailing "NV" lists the entries Button27 edits.
+        Dim frm As New S00F_BK_KhachHang(New sys_ConData.sys_ConData, New sg_Sercurity.sg_Sercurity,"v" ,"admin" ,"NV")
         frm.Show()
     End Sub
 

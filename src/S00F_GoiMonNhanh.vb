@@ -30,7 +30,7 @@ Public Class S00F_GoiMonNhanh
     End Sub
     Private Sub LoadData()
         Try
-            o.Add_NewCommand("S00S_GetData_GoiMonNhanh", sys_ConData.sys_ConData.cmdType.Proc)
+            o.Add_NewCommand("S00S_GetData_GoiMonNhanh", sys_ConData.sys_ConData.cmdType.StoredProcedure)
             o.Add_MyParametersCommand("@MaHang", SqlDbType.NVarChar, MaHang)
             o.Add_MyParametersCommand("@lang", SqlDbType.NVarChar, lg)
             dtInfo = o.ExecCommand_ReturnTable(o.Get_NewCommand)

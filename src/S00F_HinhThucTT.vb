@@ -75,7 +75,7 @@ Public Class S00F_HinhThucTT
     Private Sub SaveData()
         Try
             o.BeginTransaction()
-            o.Add_NewCommand("SELECT * FROM S00T_HinhThucTT", sys_ConData.sys_ConData.cmdType.SelectCommand)
+            o.Add_NewCommand("SELECT * FROM S00T_HinhThucTT", sys_ConData.sys_ConData.cmdType.Text)
             o.UpdateTable(o.Get_NewCommand, dtInfo)
             o.CommitTransaction()
 

@@ -308,7 +308,7 @@ Public Class S00F_KhachHang
                         txtMaKH.aaText = GetCongTo()
                         drInfo("MaKH") = txtMaKH.aaText
                     End If
-                    o.Add_NewCommand("select * from S00T_KhachHang", sys_ConData.sys_ConData.cmdType.cmd_Text)
+                    o.Add_NewCommand("select * from S00T_KhachHang", sys_ConData.sys_ConData.cmdType.Text)
                     o.UpdateTable(o.Get_NewCommand(), dtInfo)
                     ' The counter is raised only after UpdateTable succeeds and inside the same
                     ' transaction, so a rolled-back attempt does not consume a code.
@@ -341,7 +341,7 @@ Public Class S00F_KhachHang
         Try
             o.BeginTransaction()
             ' Quotes are doubled here for the same reason as in GetData.
-            o.Add_NewCommand("delete S00T_KhachHang where MaKH=N'" + Replace(Me.txtMaKH.aaText, "'", "''") + "'", sys_ConData.sys_ConData.cmdType.cmd_Text)
+            o.Add_NewCommand("delete S00T_KhachHang where MaKH=N'" + Replace(Me.txtMaKH.aaText, "'", "''") + "'", sys_ConData.sys_ConData.cmdType.Text)
             o.ExecCommand_NoReturn(o.Get_NewCommand())
             o.CommitTransaction()
         Catch ex As Exception

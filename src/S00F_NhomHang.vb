@@ -123,7 +123,7 @@ Partial Public Class S00F_NhomHang
             ' The whole table is written in one transaction and rolled back on any error. The
             ' rethrow lets btnF4_Click report the failure.
             o.BeginTransaction()
-            o.Add_NewCommand("SELECT * FROM S00T_NhomHang", sys_ConData.sys_ConData.cmdType.Update)
+            o.Add_NewCommand("SELECT * FROM S00T_NhomHang", sys_ConData.sys_ConData.cmdType.Text)
             o.UpdateTable(o.Get_NewCommand, dtInfo)
             o.CommitTransaction()
         Catch ex As Exception

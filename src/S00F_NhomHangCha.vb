@@ -113,7 +113,7 @@ Public Class S00F_NhomHangCha
             ' All changes go in one transaction. On failure it is rolled back and the error is
             ' rethrown, so btnF4_Click shows the failure message.
             o.BeginTransaction()
-            o.Add_NewCommand("SELECT * FROM S00T_NhomHangCha", sys_ConData.sys_ConData.cmdType.adText)
+            o.Add_NewCommand("SELECT * FROM S00T_NhomHangCha", sys_ConData.sys_ConData.cmdType.Text)
             o.UpdateTable(o.Get_NewCommand, dtInfo)
             o.CommitTransaction()
         Catch ex As Exception

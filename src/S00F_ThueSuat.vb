@@ -124,7 +124,7 @@ Public Class S00F_ThueSuat
             ' All inserts, updates and deletes go in one transaction. Any failure rolls back and
             ' rethrows, so btnF4 shows the failure message.
             o.BeginTransaction()
-            o.Add_NewCommand("SELECT * FROM S00T_ThueSuat", sys_ConData.sys_ConData.cmdType.Query)
+            o.Add_NewCommand("SELECT * FROM S00T_ThueSuat", sys_ConData.sys_ConData.cmdType.Text)
             o.UpdateTable(o.Get_NewCommand, dtInfo)
             o.CommitTransaction()
         Catch ex As Exception

@@ -118,7 +118,7 @@ Public Class S00F_TyGia
             ' All inserts, updates and deletes share one transaction; any failure rolls them all
             ' back and is rethrown for the caller's message.
             o.BeginTransaction()
-            o.Add_NewCommand("SELECT * FROM S00T_TyGia", sys_ConData.sys_ConData.cmdType.CmdSQL)
+            o.Add_NewCommand("SELECT * FROM S00T_TyGia", sys_ConData.sys_ConData.cmdType.Text)
             o.UpdateTable(o.Get_NewCommand, dtInfo)
             o.CommitTransaction()
         Catch ex As Exception

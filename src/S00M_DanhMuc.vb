@@ -17,24 +17,18 @@ Module S00M_DanhMuc
     Public FormatNumExcel As String = "#,##0.##"
     Public formatNumReport As String = "#,##0.##"
     ''' <summary>
-    ''' Returns True when a form with the same Name is already open, and shows nothing new.
+    ''' Returns True when a form with the same Name is already open, and activates it instead.
     ''' Otherwise it shows frm, records it and returns False. Matching is by Name only, so a
     ''' second instance of the same form counts as already open.
     ''' </summary>
     Public Function CheckFormIsLoad(ByVal frm As System.Windows.Forms.Form) As Boolean
         Dim i As Integer
-        Dim j As Integer
         CheckFormIsLoad = False
         arr_f = System.Windows.Forms.Application.OpenForms
         For i = 0 To arr_f.Count - 1
             If (frm.Name = arr_f(i).Name) Then
                 CheckFormIsLoad = True
-                For j = 1 To TotalForm
-                    If (frm.Name = myForm(i).Name) Then
-                        myForm(i).Activate()
-                        Exit Function
-                    End If
-                Next
+                arr_f(i).Activate()
                 Exit Function
             End If
         Next

@@ -1,0 +1,101 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Base of the tests: drives the program's forms on the test's thread, answers the message boxes
+''' that they show (recording what the user is told), handles modal windows and closes every window afterwards.
+''' </summary>
+Public MustInherit Class UiTest
+    Implements IDisposable
+
+    Protected ReadOnly Messages As New List(Of String)
+    Private ReadOnly answers As New Queue(Of String)
+    Private ReadOnly dialogs As New Queue(Of KeyValuePair(Of Type, Action(Of Form)))
+    Private WithEvents answerer As New Timer With {.Interval = 50}
+
+    Protected Sub New()
+        answerer.Start()
+    End Sub
+
+    ''' <summary>The buttons to press on the next message boxes, in order ("Yes", "No", "OK"); OK or the first button otherwise.</summary>
+    Protected Sub Answer(ParamArray buttons() As String)
+        For Each b In buttons : answers.Enqueue(b) : Next
+    End Sub
+
+    ''' <summary>What to do in the next window of type T once it is shown (fill it, press its buttons).</summary>
+    Protected Sub OnDialog(Of T As Form)(action As Action(Of T))
+        dialogs.Enqueue(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) action(CType(f, T))))
+    End Sub
+
+    Private Sub answerer_Tick(sender As Object, e As EventArgs) Handles answerer.Tick
+        If dialogs.Count > 0 Then
+            Dim shown = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible AndAlso f.GetType() Is dialogs.Peek().Key)
+            If shown IsNot Nothing Then dialogs.Dequeue().Value(shown)
+        End If
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.GetType().Name <> "MessageBoxForm" OrElse Not f.Visible Then Continue For
+            Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
+            Dim wanted = If(answers.Count > 0, answers.Dequeue(), "OK")
+            Dim buttons = f.Controls.OfType(Of Button)().ToList()
+            Dim b = If(buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = wanted), buttons(0))
+            b.PerformClick()
+        Next
+    End Sub
+
+    ''' <summary>Lets the windows handle what is pending.</summary>
+    Protected Shared Sub Pump()
+        For i = 1 To 5 : Application.DoEvents() : Next
+    End Sub
+
+    ''' <summary>Opens the menu and clicks one of its buttons, as a user does; returns the window that opened.</summary>
+    Protected Function OpenFromMenu(button As String) As Form
+        Dim menu As New S00F_Danhmuc
+        menu.Show()
+        Dim before = Application.OpenForms.Cast(Of Form)().ToList()
+        CType(menu.Controls.Find(button, True)(0), Button).PerformClick()
+        Pump()
+        Return Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) Not before.Contains(f))
+    End Function
+
+    Protected Shared Function Ctl(Of T As Control)(form As Control, name As String) As T
+        Return CType(form.Controls.Find(name, True)(0), T)
+    End Function
+
+    Protected Shared Function Find(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().LastOrDefault()
+    End Function
+
+    ''' <summary>Presses a key on the form, which sees it first (KeyPreview).</summary>
+    Protected Shared Sub Press(form As Form, key As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, {New KeyEventArgs(key)})
+        Pump()
+    End Sub
+
+    ''' <summary>Runs SQL through the program's own data layer; @p0, @p1 ... take the values.</summary>
+    Protected Shared Function Sql(text As String, ParamArray values() As Object) As DataTable
+        Dim o As New sys_ConData.sys_ConData
+        o.Add_NewCommand(text, sys_ConData.sys_ConData.cmdType.Text)
+        For i = 0 To values.Length - 1
+            o.Add_MyParametersCommand("@p" & i, SqlDbType.NVarChar, values(i))
+        Next
+        Return o.ExecCommand_ReturnTable(o.Get_NewCommand)
+    End Function
+
+    ''' <summary>Forgets the window handlers that were not used.</summary>
+    Protected Sub ClearDialogs()
+        dialogs.Clear()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        dialogs.Clear()
+        For Each f In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+            answers.Clear()
+            Answer("Yes")
+            f.Close()
+            Pump()
+        Next
+        answerer.Stop()
+        answerer.Dispose()
+    End Sub
+End Class

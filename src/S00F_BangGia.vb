@@ -273,6 +273,13 @@ Public Class S00F_BangGia
                 txtSoPhutSom.aaText = CStr(dtGioVang.Rows(0).Item("SoPhutSom"))
                 txtSoPhutTre.aaText = CStr(dtGioVang.Rows(0).Item("SoPhutTre"))
                 chkSuDung.aaChecked = CBool(dtGioVang.Rows(0).Item("SuDung"))
+                chkThu02.aaChecked = CBool(dtGioVang.Rows(0).Item("Thu02"))
+                chkThu03.aaChecked = CBool(dtGioVang.Rows(0).Item("Thu03"))
+                chkThu04.aaChecked = CBool(dtGioVang.Rows(0).Item("Thu04"))
+                chkThu05.aaChecked = CBool(dtGioVang.Rows(0).Item("Thu05"))
+                chkThu06.aaChecked = CBool(dtGioVang.Rows(0).Item("Thu06"))
+                chkThu07.aaChecked = CBool(dtGioVang.Rows(0).Item("Thu07"))
+                chkChuNhat.aaChecked = CBool(dtGioVang.Rows(0).Item("ChuNhat"))
 
                 cboBangGiaGioVang.aaValueCode = dtGioVang.Rows(0).Item("MaBG")
 

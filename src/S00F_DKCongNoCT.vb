@@ -78,7 +78,7 @@ Public Class S00F_DKCongNoCT
             ' Row 0 is the header row, so there is no data row to edit.
             If g.Row <= 0 Then Exit Sub
             rowIndex = g.Row
-            mode = Status_Form.Edit
+            mode = Status_Form.Modify_Mode
             For Each v As DataRow In dtInfo.Rows
                 If v.Item("ID") = g.Item(g.Row, "ID") Then
                     drInfo = v
@@ -103,7 +103,7 @@ Public Class S00F_DKCongNoCT
             dtInfo.DefaultView.RowFilter = "1=1"
             ' In Add mode a new row is appended before the controls are copied into it. In Edit
             ' mode drInfo is the row picked by F2 or a double-click.
-            If mode = Status_Form.Add Then
+            If mode = Status_Form.New_Mode Then
                 drInfo = dtInfo.NewRow()
                 dtInfo.Rows.Add(drInfo)
             End If
@@ -111,7 +111,7 @@ Public Class S00F_DKCongNoCT
             SaveData()
             ' The screen returns to Add mode and clears the entry fields. The reload refreshes the
             ' grid and fetches the next counter value.
-            mode = Status_Form.Add
+            mode = Status_Form.New_Mode
             ClearData()
             GetData_CongNoCT()
         Catch ex As Exception
@@ -154,7 +154,7 @@ Public Class S00F_DKCongNoCT
                 GetData_CongNoCT()
                 dtpNgayNhap.aaValue = Now
                 txtNam.aaText = Now.Year
-                mode = Status_Form.Add
+                mode = Status_Form.New_Mode
             End If
         Catch ex As Exception
             MsgBox("Không lấy được dữ liệu." & vbNewLine & ex.Message, MsgBoxStyle.OkOnly, "Thong Bao")
@@ -222,7 +222,7 @@ Public Class S00F_DKCongNoCT
             o.UpdateTable(o.Get_NewCommand, dtInfo)
             ' The counter is only advanced for a new line whose code came from the counter.
             ' Editing keeps the existing code.
-            If mode = Status_Form.Add And sdCT = True Then TangCongTo()
+            If mode = Status_Form.New_Mode And sdCT = True Then TangCongTo()
             o.CommitTransaction()
         Catch ex As Exception
             o.RollBackTransaction()
@@ -308,7 +308,7 @@ Public Class S00F_DKCongNoCT
         Try
             If g.Row <= 0 Then Exit Sub
             rowIndex = g.Row
-            mode = Status_Form.Edit
+            mode = Status_Form.Modify_Mode
             For Each v As DataRow In dtInfo.Rows
                 ' Deleted or detached rows are skipped because their values cannot be read.
                 If v.RowState <> DataRowState.Deleted And v.RowState <> DataRowState.Detached Then

@@ -71,7 +71,7 @@ Public Class S00F_DKTien
                 Exit Sub
             End If
             rowIndex = g.Row
-            mode = sys_InheritsForm.CStatus_Form.Status_Form.Edit
+            mode = sys_InheritsForm.CStatus_Form.Status_Form.Modify_Mode
             For Each dr In dtInfo.Rows
                 If dr.Item("ID") = g.Item(g.Row, "ID") Then
                     drInfo = dr
@@ -101,12 +101,12 @@ Public Class S00F_DKTien
             End If
             ' Clears any year filter on the view so every row is shown again.
             dtInfo.DefaultView.RowFilter = "1=1"
-            If mode = sys_InheritsForm.CStatus_Form.Status_Form.Add Then
+            If mode = sys_InheritsForm.CStatus_Form.Status_Form.New_Mode Then
                 drInfo = dtInfo.NewRow
                 dtInfo.Rows.Add(drInfo)
             End If
             GetDataControl()
-            mode = sys_InheritsForm.CStatus_Form.Status_Form.Add
+            mode = sys_InheritsForm.CStatus_Form.Status_Form.New_Mode
             ' Only the amount and date are reset. The method and note stay for the next entry.
             ClearData()
             ' Saves all pending changes in dtInfo, then reloads. The reload replaces dtInfo, so
@@ -149,7 +149,7 @@ Public Class S00F_DKTien
                 GetData_CongNoKH()
                 Me.dtpNgayNhap.aaValue = Now
                 Me.txtNam.aaText = Now.Year
-                mode = sys_InheritsForm.CStatus_Form.Status_Form.Add
+                mode = sys_InheritsForm.CStatus_Form.Status_Form.New_Mode
             End If
 
         Catch ex As Exception
@@ -279,7 +279,7 @@ Public Class S00F_DKTien
         Try
             If g.Row <= 0 Then Exit Sub
             rowIndex = g.Row
-            mode = sys_InheritsForm.CStatus_Form.Status_Form.Edit
+            mode = sys_InheritsForm.CStatus_Form.Status_Form.Modify_Mode
             For Each dr As DataRow In dtInfo.Rows
                 ' Reading a field of a deleted or detached row throws, so those rows are skipped.
                 If dr.RowState <> DataRowState.Deleted And dr.RowState <> DataRowState.Detached Then

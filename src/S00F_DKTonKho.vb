@@ -69,7 +69,7 @@ Public Class S00F_DKTonKho
             ' Row 0 is the header row, so zero or less means no data row is selected.
             If g.Row <= 0 Then Exit Sub
             rowIndex = g.Row
-            mode = Status_Form.FormEdit
+            mode = Status_Form.Modify_Mode
             For Each dr As DataRow In dtInfo.Rows
                 If dr("ID") = g(g.Row, "ID") Then drInfo = dr : Exit For
             Next
@@ -92,7 +92,7 @@ Public Class S00F_DKTonKho
             ' "1=1" matches every row, so any filter from the filter boxes is cleared and all rows
             ' show again after saving.
             dtInfo.DefaultView.RowFilter = "1=1"
-            If mode = Status_Form.FormAddNew Then
+            If mode = Status_Form.New_Mode Then
                 ' In edit mode drInfo is already the chosen row, so only add mode creates and
                 ' attaches one before it is filled.
                 drInfo = dtInfo.NewRow : dtInfo.Rows.Add(drInfo)
@@ -100,7 +100,7 @@ Public Class S00F_DKTonKho
             GetDataControl()
             ' The row is filled before this, so clearing quantity, value and date here does not
             ' affect what is saved; item, warehouse and note stay for the next entry.
-            mode = Status_Form.FormAddNew : ClearData()
+            mode = Status_Form.New_Mode : ClearData()
             SaveData()
             ' Reloading replaces dtInfo with the stored rows, so values set by the database show
             ' in the grid.
@@ -147,7 +147,7 @@ Public Class S00F_DKTonKho
                 GetData_TonKho()
                 dtpNgayNhap.aaValue = Now()
                 txtNam.aaText = Now.Year
-                mode = Status_Form.FormAddNew
+                mode = Status_Form.New_Mode
             End If
             txtTongSoLuong.aaText = Sum_Col(dtInfo, "SoLuong")
             txtTongTien.aaText = Sum_Col(dtInfo, "ThanhTien")
@@ -287,7 +287,7 @@ Public Class S00F_DKTonKho
         Try
             If g.Row <= 0 Then Exit Sub
             rowIndex = g.Row
-            mode = Status_Form.FormEdit
+            mode = Status_Form.Modify_Mode
             For Each dr As DataRow In dtInfo.Rows
                 ' Deleted or detached rows are skipped because reading their fields throws.
                 If dr.RowState <> DataRowState.Deleted And dr.RowState <> DataRowState.Detached AndAlso dr("ID") = g(g.Row, "ID") Then drInfo = dr : Exit For

@@ -26,7 +26,7 @@ Public Class S00F_HangHoa
         o = New sys_ConData.sys_ConData
         sec = New sg_Sercurity.sg_Sercurity
         lg = "v"
-        Mode = CStatus_Form.Status_Form.AddNewOne
+        Mode = CStatus_Form.Status_Form.New_Mode
         strMaHang = ""
 
         fCT = New sys_COUNTER.sys_cCounter
@@ -40,7 +40,7 @@ Public Class S00F_HangHoa
         o = objData
         lg = strLang
         strUser = User
-        Mode = CStatus_Form.Status_Form.AddNewOne
+        Mode = CStatus_Form.Status_Form.New_Mode
         strMaHang = ""
 
         fCT = New sys_COUNTER.sys_cCounter
@@ -53,7 +53,7 @@ Public Class S00F_HangHoa
         o = objData
         lg = strLang
         strUser = User
-        Mode = CStatus_Form.Status_Form.AddNewOne
+        Mode = CStatus_Form.Status_Form.New_Mode
         strMaHang = ""
 
         fCT = New sys_COUNTER.sys_cCounter
@@ -68,16 +68,16 @@ Public Class S00F_HangHoa
         lg = strLang
         strUser = User
         ' LoaiHH is not set here; it comes from the stored row in SetDataControl.
-        Mode = CStatus_Form.Status_Form.OnlyView
+        Mode = CStatus_Form.Status_Form.ReadOnly_Mode
         fCT = New sys_COUNTER.sys_cCounter
     End Sub
 
     Private Sub S00F_HangHoa_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             LoadData(0)
-            If Mode = CStatus_Form.Status_Form.AddNewOne Then
+            If Mode = CStatus_Form.Status_Form.New_Mode Then
                 NewMode()
-            ElseIf Mode = CStatus_Form.Status_Form.OnlyView Then
+            ElseIf Mode = CStatus_Form.Status_Form.ReadOnly_Mode Then
                 ReadOnlyMode()
             End If
             ' Applied after the mode has set button states, so permissions have the final say.
@@ -292,7 +292,7 @@ Public Class S00F_HangHoa
                     ' sdCT is true only when NewMode got a code from the counter. The code is
                     ' fetched again inside each transaction, so a retry picks up a fresh number if
                     ' another save took the previous one.
-                    If Mode = CStatus_Form.Status_Form.AddNewOne And sdCT = True Then
+                    If Mode = CStatus_Form.Status_Form.New_Mode And sdCT = True Then
                         GetCongTo()
                         drInfo("MaHang") = txtMaHang.aaText
                     End If
@@ -301,14 +301,14 @@ Public Class S00F_HangHoa
                     o.UpdateTable(o.Get_NewCommand, dtInfo)
                     ' The counter is advanced only after the row is written and inside the same
                     ' transaction. A failed insert therefore never uses up a number.
-                    If Mode = CStatus_Form.Status_Form.AddNewOne And sdCT = True Then
+                    If Mode = CStatus_Form.Status_Form.New_Mode And sdCT = True Then
                         TangCongTo()
                     End If
                     o.CommitTransaction()
                     Exit For
                 Catch ex As Exception
                     o.RollBackTransaction()
-                    If Mode = CStatus_Form.Status_Form.AddNewOne Then
+                    If Mode = CStatus_Form.Status_Form.New_Mode Then
                         ' SetAdded requires the row to be Unchanged, so AcceptChanges must come
                         ' first. Together they put the row back in Added state, so the next
                         ' attempt inserts it again.
@@ -339,7 +339,7 @@ Public Class S00F_HangHoa
             GetData()
             If dtInfo.Rows.Count = 0 Then
                 drInfo = dtInfo.NewRow
-                Mode = CStatus_Form.Status_Form.AddNewOne
+                Mode = CStatus_Form.Status_Form.New_Mode
                 dtInfo.Rows.Add(drInfo)
 
                 ' This only reads the counter without advancing it. The displayed code can be
@@ -363,7 +363,7 @@ Public Class S00F_HangHoa
                 End If
             ElseIf dtInfo.Rows.Count > 0 Then
                 drInfo = dtInfo.Rows(0)
-                Mode = CStatus_Form.Status_Form.EditDetail
+                Mode = CStatus_Form.Status_Form.Modify_Mode
                 SetDataControl()
                 SetEnableControl(True)
                 EnableButton(False, True, True, False)
@@ -388,7 +388,7 @@ Public Class S00F_HangHoa
             GetData()
             If dtInfo.Rows.Count > 0 Then
                 drInfo = dtInfo.Rows(0)
-                Mode = CStatus_Form.Status_Form.OnlyView
+                Mode = CStatus_Form.Status_Form.ReadOnly_Mode
                 SetDataControl()
                 SetEnableControl(False)
                 EnableButton(True, True, False, True)
@@ -401,7 +401,7 @@ Public Class S00F_HangHoa
     End Sub
     Private Sub EditMode()
         Try
-            Mode = CStatus_Form.Status_Form.EditDetail
+            Mode = CStatus_Form.Status_Form.Modify_Mode
             SetEnableControl(True)
             txtMaHang.Enabled = False
             EnableButton(False, True, True, True)
@@ -421,7 +421,7 @@ Public Class S00F_HangHoa
         EnableButton(True, True, False, True)
         txtMaHang.Enabled = False
         ' Leaving AddNewOne/EditDetail means closing after a save asks no confirmation.
-        Mode = CStatus_Form.Status_Form.SaveDetail
+        Mode = CStatus_Form.Status_Form.Save_Mode
     End Sub
 
 #End Region
@@ -433,7 +433,7 @@ Public Class S00F_HangHoa
 
     Private Sub S00F_HangHoa_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Only unsaved add or edit states prompt before closing.
-        If Mode = CStatus_Form.Status_Form.AddNewOne Or Mode = CStatus_Form.Status_Form.EditDetail Then
+        If Mode = CStatus_Form.Status_Form.New_Mode Or Mode = CStatus_Form.Status_Form.Modify_Mode Then
             If MessageBox.Show(IIf(lg.ToLower = "v", S00M_DanhMuc.MsgCloseV, S00M_DanhMuc.MsgCloseE), _
                     IIf(lg.ToLower = "v", S00M_DanhMuc.MsgTitleV, S00M_DanhMuc.MsgTitleE), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                 e.Cancel = True
@@ -459,7 +459,7 @@ Public Class S00F_HangHoa
     Private Sub LnkGoiMonNhanh_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LnkGoiMonNhanh.LinkClicked
         ' Quick order needs a saved product code, so it is blocked until the record leaves add
         ' mode.
-        If Mode = CStatus_Form.Status_Form.AddNewOne Then
+        If Mode = CStatus_Form.Status_Form.New_Mode Then
             MessageBox.Show("Hàng hóa chưa được tạo, không thể tạo gọi món nhanh được.", "RalneTix", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If

@@ -10,7 +10,7 @@ Public Class S00F_DKTonKho
     Dim dtInfo As DataTable
     Dim drInfo As DataRow
     ''' <summary>
-    ''' FormAddNew makes btnAdd insert a new row; FormEdit makes it overwrite drInfo, the row picked
+    ''' New_Mode makes btnAdd insert a new row; Modify_Mode makes it overwrite drInfo, the row picked
     ''' from the grid.
     ''' </summary>
     Dim mode As Status_Form 'Dung cap nhat du lieu

@@ -420,7 +420,7 @@ Public Class S00F_HangHoa
         SetEnableControl(False)
         EnableButton(True, True, False, True)
         txtMaHang.Enabled = False
-        ' Leaving AddNewOne/EditDetail means closing after a save asks no confirmation.
+        ' Leaving New_Mode/Modify_Mode means closing after a save asks no confirmation.
         Mode = CStatus_Form.Status_Form.Save_Mode
     End Sub
 

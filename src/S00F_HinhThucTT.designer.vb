@@ -41,7 +41,7 @@ Partial Class S00F_HinhThucTT
         '
         'g
         '
-        Me.g.aaColNotNull = "MaThue"
+        Me.g.aaColNotNull = "Ma"
         Me.g.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)

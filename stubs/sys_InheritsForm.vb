@@ -14,11 +14,11 @@ Namespace sys_InheritsForm
 
         Public Sub New()
             MyBase.New()
-            ' Placed for the usual 784 x 562 window; the designers of smaller windows move them.
-            Dim f As New Font("Microsoft Sans Serif", 6.0!)
-            btnF1 = New Button With {.Name = "btnF1", .Text = "F1", .Font = f, .Location = New Point(761, -1), .Size = New Size(22, 20)}
-            btnF11 = New Button With {.Name = "btnF11", .Text = "F11", .Font = f, .Location = New Point(738, -1), .Size = New Size(22, 20)}
-            btnESC = New Button With {.Name = "btnESC", .Text = "Thoát", .Location = New Point(714, 533), .Size = New Size(64, 25)}
+            ' Placed for the usual 784 x 562 window (the designers of smaller ones move them), last in tab order.
+            Dim f As New Font("Microsoft Sans Serif", 5.25!)
+            btnF1 = New Button With {.Name = "btnF1", .Text = "F1", .Font = f, .Location = New Point(761, -1), .Size = New Size(22, 20), .TabIndex = 1001}
+            btnF11 = New Button With {.Name = "btnF11", .Text = "F11", .Font = f, .Location = New Point(738, -1), .Size = New Size(22, 20), .TabIndex = 1002}
+            btnESC = New Button With {.Name = "btnESC", .Text = "Thoát", .Location = New Point(714, 533), .Size = New Size(64, 25), .TabIndex = 1000}
             ClientSize = New Size(784, 562)
             KeyPreview = True
             Controls.AddRange(New Control() {btnF1, btnF11, btnESC})

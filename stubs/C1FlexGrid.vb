@@ -788,7 +788,11 @@ Namespace C1.Win.C1FlexGrid
             AddHandler e.Control.KeyDown, AddressOf Editor_KeyDown
         End Sub
         Private Sub Editor_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
-            If e.KeyCode <> Keys.Enter AndAlso v.IsCurrentCellInEditMode Then RaiseEvent KeyDownEdit(Me, New KeyEditEventArgs(Row, Col, e.KeyData))
+            If e.KeyCode = Keys.Enter Then
+                e.Handled = DoKey(e.KeyData)
+            ElseIf v.IsCurrentCellInEditMode Then
+                RaiseEvent KeyDownEdit(Me, New KeyEditEventArgs(Row, Col, e.KeyData))
+            End If
         End Sub
 
         ' Enter (KeyDownEdit while editing, then KeyActionEnter) and Delete (AllowDelete); True when handled.

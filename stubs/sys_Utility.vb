@@ -139,7 +139,8 @@ Namespace sys_Utility
     End Class
 
     ' Look-up dialog: the list narrows as the user types; Enter or a double-click picks the current row.
-    ' One instance is shown again and again, so closing only hides it.
+    ' One instance is shown again and again, so closing only hides it. aaFormClose tells that it closed
+    ' without a pick: the caller then drops a typed code that is not in the list.
     Public Class FormSearch
         Inherits Form
         Public Event aaItemSelected(ByVal dr As DataRow, ByVal Multi As Boolean)
@@ -148,6 +149,7 @@ Namespace sys_Utility
         Public WithEvents grdList As New DataGridView
         Private dv As DataView
         Private sCols() As String
+        Private bPicked As Boolean
 
         Public Sub New()
             KeyPreview = True : StartPosition = FormStartPosition.CenterParent : Size = New Size(560, 420)
@@ -200,6 +202,7 @@ Namespace sys_Utility
         Private Sub ChonDong()
             Dim i As Integer = If(grdList.CurrentRow Is Nothing, 0, grdList.CurrentRow.Index)
             If dv Is Nothing OrElse i >= dv.Count Then Return
+            bPicked = True
             RaiseEvent aaItemSelected(dv(i).Row, False)
             Close()
         End Sub
@@ -223,7 +226,8 @@ Namespace sys_Utility
 
         Private Sub FormSearch_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
             If Not Modal Then e.Cancel = True : Hide()
-            RaiseEvent aaFormClose()
+            If Not bPicked Then RaiseEvent aaFormClose()
+            bPicked = False
         End Sub
     End Class
 End Namespace

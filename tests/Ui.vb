@@ -11,7 +11,7 @@ Public MustInherit Class UiTest
 
     Protected ReadOnly Messages As New List(Of String)
     Private ReadOnly answers As New Queue(Of String)
-    Private ReadOnly dialogs As New Queue(Of KeyValuePair(Of Type, Action(Of Form)))
+    Private ReadOnly dialogs As New List(Of KeyValuePair(Of Type, Action(Of Form)))
     Private WithEvents answerer As New Timer With {.Interval = 50}
 
     Protected Sub New()
@@ -25,14 +25,17 @@ Public MustInherit Class UiTest
 
     ''' <summary>What to do in the next window of type T once it is shown (fill it, press its buttons).</summary>
     Protected Sub OnDialog(Of T As Form)(action As Action(Of T))
-        dialogs.Enqueue(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) action(CType(f, T))))
+        dialogs.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) action(CType(f, T))))
     End Sub
 
     Private Sub answerer_Tick(sender As Object, e As EventArgs) Handles answerer.Tick
-        If dialogs.Count > 0 Then
-            Dim shown = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible AndAlso f.GetType() Is dialogs.Peek().Key)
-            If shown IsNot Nothing Then dialogs.Dequeue().Value(shown)
-        End If
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList()
+            Dim i = dialogs.FindIndex(Function(d) d.Key Is f.GetType())
+            If i < 0 Then Continue For
+            Dim handler = dialogs(i).Value
+            dialogs.RemoveAt(i)
+            handler.Invoke(f)
+        Next
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             If f.GetType().Name <> "MessageBoxForm" OrElse Not f.Visible Then Continue For
             Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))

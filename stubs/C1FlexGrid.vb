@@ -4,60 +4,21 @@
 Imports System.ComponentModel
 
 Namespace C1.Win.C1FlexGrid.Util.BaseControls
-    Public Enum BorderStyleEnum
-        FixedSingle
-        Fixed3D
-        Flat
-    End Enum
+    Public Enum BorderStyleEnum : FixedSingle : Fixed3D : Flat : End Enum
 End Namespace
 
 Namespace C1.Win.C1FlexGrid
-    Public Enum AggregateEnum
-        None
-        Clear
-        Sum
-    End Enum
-    Public Enum AllowFreezingEnum
-        None
-        Columns
-        Rows
-    End Enum
-    Public Enum AllowMergingEnum
-        None
-        RestrictCols
-        Nodes
-    End Enum
-    Public Enum AllowSortingEnum
-        None
-    End Enum
-    Public Enum BorderStyleEnum
-        Raised
-    End Enum
-    Public Enum CellStyleEnum
-        Subtotal0
-        Subtotal1
-        Subtotal2
-    End Enum
-    Public Enum DragModeEnum
-        Manual
-        Automatic
-        AutomaticCopy
-    End Enum
-    Public Enum FileFlags
-        IncludeFixedCells = 1
-    End Enum
-    Public Enum KeyActionEnum
-        MoveDown
-        MoveAcross
-        MoveAcrossOut
-    End Enum
-    Public Enum SelectionModeEnum
-        Cell
-        Row
-    End Enum
-    Public Enum TreeStyleFlags
-        Simple
-    End Enum
+    Public Enum AggregateEnum : None : Clear : Sum : End Enum
+    Public Enum AllowFreezingEnum : None : Columns : Rows : End Enum
+    Public Enum AllowMergingEnum : None : RestrictCols : Nodes : End Enum
+    Public Enum AllowSortingEnum : None : End Enum
+    Public Enum BorderStyleEnum : Raised : End Enum
+    Public Enum CellStyleEnum : Subtotal0 : Subtotal1 : Subtotal2 : End Enum
+    Public Enum DragModeEnum : Manual : Automatic : AutomaticCopy : End Enum
+    Public Enum FileFlags : IncludeFixedCells = 1 : End Enum
+    Public Enum KeyActionEnum : MoveDown : MoveAcross : MoveAcrossOut : End Enum
+    Public Enum SelectionModeEnum : Cell : Row : End Enum
+    Public Enum TreeStyleFlags : Simple : End Enum
 
     Public Class RowColEventArgs
         Inherits EventArgs
@@ -667,7 +628,6 @@ Namespace C1.Win.C1FlexGrid
             If dc IsNot Nothing AndAlso dc.DataType Is GetType(Boolean) Then c = New DataGridViewCheckBoxColumn Else c = New DataGridViewTextBoxColumn
             c.Name = name : c.HeaderText = name
             c.SortMode = DataGridViewColumnSortMode.NotSortable
-            If dc IsNot Nothing Then c.ValueType = dc.DataType
             v.Columns.Add(c)
             mCols.list.Add(New Column(Me, c, dc))
         End Sub
@@ -681,7 +641,7 @@ Namespace C1.Win.C1FlexGrid
                 k.c.DefaultCellStyle.BackColor = If(fixed, SystemColors.Control, Color.Empty)
                 k.c.Visible = k.vis AndAlso k.w <> 0
                 k.c.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
-                If k.w > 0 Then k.c.Width = k.w Else If fixed Then k.c.Width = 20
+                If k.w > 0 Then k.c.Width = Math.Max(k.w, k.c.MinimumWidth) Else If fixed Then k.c.Width = 20
                 If k.c.Visible AndAlso Not fixed Then last = k.c
             Next
             If mExtend AndAlso last IsNot Nothing Then last.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
@@ -726,8 +686,6 @@ Namespace C1.Win.C1FlexGrid
                     v.CurrentCell = v.Rows(r0 - 1).Cells(c0)
                 Catch ex As InvalidOperationException
                 End Try
-            ElseIf v.CurrentCell IsNot Nothing AndAlso v.CurrentCell.ColumnIndex < mCols.Fixed AndAlso NextCol(-1) >= 0 Then
-                v.CurrentCell = v.CurrentCell.OwningRow.Cells(NextCol(-1))
             End If
             RaiseEvent AfterDataRefresh(Me, New ListChangedEventArgs(ListChangedType.Reset, -1))
         End Sub
@@ -768,7 +726,13 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         Private Sub v_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles v.CellEndEdit
-            Item(e.RowIndex + 1, e.ColumnIndex) = v.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+            Try
+                Item(e.RowIndex + 1, e.ColumnIndex) = v.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+            Catch ex As ArgumentException
+                ' Text that the column's type can't take: the cell shows the row's value again.
+                LoadRow(v.Rows(e.RowIndex))
+                Return
+            End Try
             RaiseEvent AfterEdit(Me, New RowColEventArgs(e.RowIndex + 1, e.ColumnIndex))
         End Sub
 
@@ -777,10 +741,19 @@ Namespace C1.Win.C1FlexGrid
             If v.IsCurrentCellDirty AndAlso TypeOf v.CurrentCell Is DataGridViewCheckBoxCell Then v.EndEdit()
         End Sub
 
+        ' Mono parses typed text by the type of the cell's value (so "1,234.5" fails for a Double); the text goes through
+        ' the Item setter instead, where the DataRow converts it, and text it refuses leaves the cell as it was.
         Private Sub v_DataError(ByVal sender As Object, ByVal e As DataGridViewDataErrorEventArgs) Handles v.DataError
             e.ThrowException = False
-            e.Cancel = False
+            Dim txt As String = If(v.EditingControl Is Nothing, Nothing, v.EditingControl.Text)
             v.CancelEdit()
+            If txt Is Nothing Then Return
+            Try
+                Item(e.RowIndex + 1, e.ColumnIndex) = txt
+                v.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Item(e.RowIndex + 1, e.ColumnIndex)
+                RaiseEvent AfterEdit(Me, New RowColEventArgs(e.RowIndex + 1, e.ColumnIndex))
+            Catch ex As ArgumentException
+            End Try
         End Sub
 
         Private Sub v_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles v.EditingControlShowing
@@ -820,7 +793,7 @@ Namespace C1.Win.C1FlexGrid
             End If
             Return False
         End Function
-        Private Function NextCol(ByVal c As Integer) As Integer
+        Friend Function NextCol(ByVal c As Integer) As Integer
             For i As Integer = Math.Max(c + 1, mCols.Fixed) To v.Columns.Count - 1
                 If v.Columns(i).Visible Then Return i
             Next
@@ -843,18 +816,21 @@ Namespace C1.Win.C1FlexGrid
                 edCur.Text = txt
             End If
             AddHandler edCur.KeyDown, AddressOf Custom_KeyDown
-            AddHandler edCur.Leave, AddressOf Editor_Changed
+            AddHandler edCur.Leave, AddressOf Editor_Leave
             edCur.Focus()
         End Sub
         Private Sub Editor_Changed(ByVal sender As Object, ByVal e As EventArgs)
             EndEdits(True)
+        End Sub
+        Private Sub Editor_Leave(ByVal sender As Object, ByVal e As EventArgs)
+            EndEdits(True, False)
         End Sub
         Private Sub Custom_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
             If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Escape Then EndEdits(e.KeyCode = Keys.Enter) : e.Handled = True
         End Sub
 
         ' Ends any edit: the grid's own (committed) and a handler's control (its text goes into the cell when commit).
-        Friend Sub EndEdits(ByVal commit As Boolean)
+        Friend Sub EndEdits(ByVal commit As Boolean, Optional ByVal refocus As Boolean = True)
             If v.IsCurrentCellInEditMode Then
                 If Not commit Then v.CancelEdit()
                 v.EndEdit()
@@ -863,7 +839,7 @@ Namespace C1.Win.C1FlexGrid
             Dim ed As Control = edCur
             edCur = Nothing
             RemoveHandler ed.KeyDown, AddressOf Custom_KeyDown
-            RemoveHandler ed.Leave, AddressOf Editor_Changed
+            RemoveHandler ed.Leave, AddressOf Editor_Leave
             If TypeOf ed Is ComboBox Then RemoveHandler CType(ed, ComboBox).SelectedIndexChanged, AddressOf Editor_Changed
             ed.Visible = False
             ed.Parent = edParent
@@ -871,12 +847,16 @@ Namespace C1.Win.C1FlexGrid
                 Item(edR, edC) = ed.Text
                 RaiseEvent AfterEdit(Me, New RowColEventArgs(edR, edC))
             End If
-            v.Focus()
+            If refocus Then v.Focus()
         End Sub
 
         Protected Overrides Sub OnLeave(ByVal e As EventArgs)
-            EndEdits(True)
+            EndEdits(True, False)
             MyBase.OnLeave(e)
+        End Sub
+        Private Sub v_ColumnWidthChanged(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs) Handles v.ColumnWidthChanged
+            ' A column that the user drags keeps its new width, so that SaveFormatGrid saves it.
+            If Control.MouseButtons = MouseButtons.Left AndAlso e.Column.Index < mCols.Count Then mCols(e.Column.Index).w = e.Column.Width
         End Sub
         Private Sub v_Click(ByVal sender As Object, ByVal e As EventArgs) Handles v.Click
             OnClick(e)
@@ -892,26 +872,29 @@ Namespace C1.Win.C1FlexGrid
         Private Function CellText(ByVal r As Integer, ByVal c As Integer) As String
             Return If(TryCast(v.Rows(r).Cells(c).FormattedValue, String), "")
         End Function
-        Private Sub v_RowPrePaint(ByVal sender As Object, ByVal e As DataGridViewRowPrePaintEventArgs) Handles v.RowPrePaint
-            If Not Spills(e.RowIndex) Then Return
-            Dim bc As Color = v.Rows(e.RowIndex).DefaultCellStyle.BackColor
-            Using b As New SolidBrush(If(bc.IsEmpty, e.InheritedRowStyle.BackColor, bc))
-                e.Graphics.FillRectangle(b, e.RowBounds)
-            End Using
-        End Sub
+        ' Each cell of the span paints its background and the part of the text that falls in it.
         Private Sub v_CellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs) Handles v.CellPainting
             If e.ColumnIndex < mCols.Fixed OrElse Not Spills(e.RowIndex) Then Return
             e.Handled = True
-            Dim s As String = CellText(e.RowIndex, e.ColumnIndex), w As Integer = e.CellBounds.Width
-            If s = "" Then Return
-            e.Paint(e.ClipBounds, DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border)
-            For i As Integer = e.ColumnIndex + 1 To v.Columns.Count - 1
+            Dim o As Integer = e.ColumnIndex, x As Integer = e.CellBounds.X, w As Integer
+            Do While CellText(e.RowIndex, o) = "" OrElse Not v.Columns(o).Visible
+                o -= 1
+                If o < mCols.Fixed Then Exit Do
+                If v.Columns(o).Visible Then x -= v.Columns(o).Width
+            Loop
+            e.Paint(e.ClipBounds, If(o = e.ColumnIndex, DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border, DataGridViewPaintParts.Background))
+            If o < mCols.Fixed Then Return
+            w = v.Columns(o).Width
+            For i As Integer = o + 1 To v.Columns.Count - 1
                 If Not v.Columns(i).Visible Then Continue For
                 If CellText(e.RowIndex, i) <> "" Then Exit For
                 w += v.Columns(i).Width
             Next
-            TextRenderer.DrawText(e.Graphics, s, If(e.CellStyle.Font, v.Font), New Rectangle(e.CellBounds.X + 2, e.CellBounds.Y, w - 4, e.CellBounds.Height),
+            Dim clip As Region = e.Graphics.Clip
+            e.Graphics.SetClip(e.CellBounds, Drawing2D.CombineMode.Intersect)
+            TextRenderer.DrawText(e.Graphics, CellText(e.RowIndex, o), If(e.CellStyle.Font, v.Font), New Rectangle(x + 2, e.CellBounds.Y, w - 4, e.CellBounds.Height),
                                   e.CellStyle.ForeColor, TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis Or TextFormatFlags.NoPrefix)
+            e.Graphics.Clip = clip
         End Sub
 
         Friend Class View
@@ -920,6 +903,11 @@ Namespace C1.Win.C1FlexGrid
             Public Sub New(ByVal grid As C1FlexGrid)
                 g = grid
             End Sub
+            ' The current cell is never in a fixed column (a click there goes to the row's first cell).
+            Protected Overrides Function SetCurrentCellAddressCore(ByVal c As Integer, ByVal r As Integer, ByVal anchor As Boolean, ByVal validate As Boolean, ByVal mouse As Boolean) As Boolean
+                If c >= 0 AndAlso c < g.Cols.Fixed AndAlso g.NextCol(-1) >= 0 Then c = g.NextCol(-1)
+                Return MyBase.SetCurrentCellAddressCore(c, r, anchor, validate, mouse)
+            End Function
             Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
                 Return g.DoKey(keyData) OrElse MyBase.ProcessDialogKey(keyData)
             End Function

@@ -139,8 +139,8 @@ Namespace sys_Utility
     End Class
 
     ' Look-up dialog: the list narrows as the user types; Enter or a double-click picks the current row.
-    ' One instance is shown again and again, so closing only hides it. aaFormClose tells that it closed
-    ' without a pick: the caller then drops a typed code that is not in the list.
+    ' One instance is shown again and again, so closing only hides it. aaFormClose follows any pick:
+    ' the caller then drops a typed code that is not in the list.
     Public Class FormSearch
         Inherits Form
         Public Event aaItemSelected(ByVal dr As DataRow, ByVal Multi As Boolean)
@@ -149,7 +149,6 @@ Namespace sys_Utility
         Public WithEvents grdList As New DataGridView
         Private dv As DataView
         Private sCols() As String
-        Private bPicked As Boolean
 
         Public Sub New()
             KeyPreview = True : StartPosition = FormStartPosition.CenterParent : Size = New Size(560, 420)
@@ -202,7 +201,6 @@ Namespace sys_Utility
         Private Sub ChonDong()
             Dim i As Integer = If(grdList.CurrentRow Is Nothing, 0, grdList.CurrentRow.Index)
             If dv Is Nothing OrElse i >= dv.Count Then Return
-            bPicked = True
             RaiseEvent aaItemSelected(dv(i).Row, False)
             Close()
         End Sub
@@ -226,8 +224,7 @@ Namespace sys_Utility
 
         Private Sub FormSearch_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
             If Not Modal Then e.Cancel = True : Hide()
-            If Not bPicked Then RaiseEvent aaFormClose()
-            bPicked = False
+            RaiseEvent aaFormClose()
         End Sub
     End Class
 End Namespace

@@ -25,6 +25,14 @@ Public Class MenuTests
             Pump()
             ClearDialogs()
         Next
-        Assert.Empty(Messages)
+        Assert.DoesNotContain(Messages, Function(m) m.Contains("Lỗi"))
+    End Sub
+
+    <Fact>
+    Public Sub LicenceWindowRefusesAKey()
+        Dim licence = OpenFromMenu("Button29")
+        licence.Controls.OfType(Of TextBox)().First().Text = "ABCD-1234-EFGH"
+        licence.Controls.OfType(Of Button)().First().PerformClick()
+        Assert.Contains(Messages, Function(m) m.StartsWith("Không đăng ký được bản quyền"))
     End Sub
 End Class

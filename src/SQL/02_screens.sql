@@ -124,7 +124,7 @@ END$$
 
 CREATE OR REPLACE PROCEDURE S00S_GetData_GoiMonNhanh(IN MaHang VARCHAR(50), IN lang VARCHAR(10))
 BEGIN
-  SELECT g.MaHang, g.MaMon, IF(lang = 'v', h.TenHang_V, h.TenHang_E) AS TenMon, g.SoLuong
+  SELECT g.MaHang, g.MaMon, g.SoLuong, IF(lang = 'v', h.TenHang_V, h.TenHang_E) AS TenMon
   FROM S00T_HangHoa_GoiMonNhanh g LEFT JOIN S00T_HangHoa h ON h.MaHang = g.MaMon
   WHERE g.MaHang = MaHang
   ORDER BY g.MaMon;

@@ -4,4 +4,4 @@ set -e
 cd "$(dirname "$0")/.."
 bash tools/setup.sh
 export MONO_IOMAP=all
-xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/tests.vbproj "$@"
+timeout 3600 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/tests.vbproj "$@"

@@ -450,10 +450,11 @@ Namespace sg_Controls
             End Set
         End Property
 
-        ' Deletes each data row whose aaColNotNull cell is empty; a name that is not a column leaves the rows alone.
+        ' Deletes each data row whose aaColNotNull cell is empty; a name that is not a data column ("" names the fixed
+        ' column) leaves the rows alone.
         Public Sub aaDeleteRowNull()
             Dim c As Integer = Cols.IndexOf(aaColNotNull)
-            If c < 0 Then Return
+            If c < Cols.Fixed Then Return
             For i As Integer = Rows.Count - 1 To Rows.Fixed Step -1
                 If Rows(i).IsNode Then Continue For
                 Dim val As Object = Item(i, c)

@@ -32,6 +32,15 @@ Namespace sys_InheritsForm
             Close()
         End Sub
 
+        ' A form that closes itself in its Load (a list whose filter was cancelled) is already disposed when Mono's
+        ' Show goes on to its handle; Windows just leaves it closed.
+        Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
+            Try
+                MyBase.SetVisibleCore(value)
+            Catch ex As ObjectDisposedException When IsDisposed
+            End Try
+        End Sub
+
         ' The form's own KeyDown handlers run first; F11 and Esc act unless they took the key.
         Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
             MyBase.OnKeyDown(e)

@@ -2,7 +2,7 @@ Public Class CatalogueComboTests
     Inherits UiTest
 
     ' Types into a cell as the user does: the new-row line (row = g.Rows.Count) first adds a row.
-    Private Shared Sub Type(g As sg_Controls.sg_Grid, row As Integer, col As String, text As String)
+    Private Shared Sub TypeIn(g As sg_Controls.sg_Grid, row As Integer, col As String, text As String)
         g.StartEditing(row, g.Cols(col).Index)
         g.Editor.Text = text
     End Sub
@@ -41,8 +41,8 @@ Public Class CatalogueComboTests
         Dim last = CInt(g(g.Rows.Count - 1, "STTu"))
         Assert.Equal("NHT2", g(g.Rows.Count - 1, "MaNhom"))
         Dim r = g.Rows.Count
-        Type(g, r, "MaNhom", "NHT1")
-        Type(g, r, "TenNhom_V", "Nhóm thử")
+        TypeIn(g, r, "MaNhom", "NHT1")
+        TypeIn(g, r, "TenNhom_V", "Nhóm thử")
         Assert.Equal(last + 1, CInt(g(r, "STTu")))
         Pick(g, r, "TenNhomCha", "Cha thử NHT")
         Assert.Equal("NHCT1", g(r, "MaNhomCha"))
@@ -68,8 +68,8 @@ Public Class CatalogueComboTests
         Dim g = Ctl(Of sg_Controls.sg_Grid)(f, "g")
         Dim last = CInt(g(g.Rows.Count - 1, "STTu"))
         Dim r = g.Rows.Count
-        Type(g, r, "MaKV", "KVT1")
-        Type(g, r, "TenKV_V", "Khu thử")
+        TypeIn(g, r, "MaKV", "KVT1")
+        TypeIn(g, r, "TenKV_V", "Khu thử")
         Assert.Same(Ctl(Of ComboBox)(f, "cboPrinter"), Pick(g, r, "MayIn", Nothing))
         Delete(f, g, "MaKV", "KVT2", "Yes")
         Press(f, Keys.F4)
@@ -88,8 +88,8 @@ Public Class CatalogueComboTests
         Dim f = OpenFromMenu("Button21")
         Dim g = Ctl(Of sg_Controls.sg_Grid)(f, "g")
         Dim r = g.Rows.Count
-        Type(g, r, "MaThoiDiem", "TDT1")
-        Type(g, r, "TenThoiDiem_V", "Tối thử")
+        TypeIn(g, r, "MaThoiDiem", "TDT1")
+        TypeIn(g, r, "TenThoiDiem_V", "Tối thử")
         Dim hours = Pick(g, r, "GioBD", "18")
         Assert.Equal(24, hours.Items.Count)
         Dim minutes = Pick(g, r, "PhutBD", "45")
@@ -112,9 +112,9 @@ Public Class CatalogueComboTests
         Dim g = Ctl(Of sg_Controls.sg_Grid)(f, "g")
         Assert.True(RowOf(g, "MaThue", "TST2") > 0)
         Dim r = g.Rows.Count
-        Type(g, r, "MaThue", "TST1")
-        Type(g, r, "TenThue_V", "Thuế thử")
-        Type(g, r, "ThueSuat", "10")
+        TypeIn(g, r, "MaThue", "TST1")
+        TypeIn(g, r, "TenThue_V", "Thuế thử")
+        TypeIn(g, r, "ThueSuat", "10")
         Delete(f, g, "MaThue", "TST2", "Yes")
         Press(f, Keys.F4)
         Assert.Contains("Lưu thành công!", Messages)
@@ -131,8 +131,8 @@ Public Class CatalogueComboTests
         Dim f = OpenFromMenu("Button28")
         Dim g = Ctl(Of sg_Controls.sg_Grid)(f, "g")
         Dim r = g.Rows.Count
-        Type(g, r, "MaTyGia", "TGT1")
-        Type(g, r, "TenTyGia", "Tỷ giá thử")
+        TypeIn(g, r, "MaTyGia", "TGT1")
+        TypeIn(g, r, "TenTyGia", "Tỷ giá thử")
         Assert.Equal(0D, CDec(g(r, "TyGia")))
         Delete(f, g, "MaTyGia", "TGT2", "Yes")
         Press(f, Keys.F4)
@@ -152,13 +152,13 @@ Public Class CatalogueComboTests
         Delete(f, g, "MaThue", "TSR2", "No")
         Assert.True(RowOf(g, "MaThue", "TSR2") > 0)
         Dim r = g.Rows.Count
-        Type(g, r, "MaThue", "TSR 1")
-        Type(g, r, "TenThue_V", "Thuế sai mã")
+        TypeIn(g, r, "MaThue", "TSR 1")
+        TypeIn(g, r, "TenThue_V", "Thuế sai mã")
         Press(f, Keys.F4)
         Assert.Contains(Messages, Function(m) m.StartsWith("Mã thuế không được chứa"))
         Assert.Equal(0, Sql("select * from S00T_ThueSuat where MaThue = @p0", "TSR 1").Rows.Count)
-        Type(g, r, "MaThue", "TSR1")
-        Type(g, r + 1, "MaThue", "TSR2")
+        TypeIn(g, r, "MaThue", "TSR1")
+        TypeIn(g, r + 1, "MaThue", "TSR2")
         Press(f, Keys.F4)
         Assert.Contains(Messages, Function(m) m.StartsWith("Lưu thất bại!"))
         Assert.Equal(0, Sql("select * from S00T_ThueSuat where MaThue = @p0", "TSR1").Rows.Count)

@@ -5,8 +5,8 @@ Public Class LayoutTests
 
     <Fact>
     Public Sub F11LayoutComesBackWhenTheScreenOpensAgain()
-        Dim file = Path.Combine(Application.StartupPath, "Layouts", "S00F_ThueSuat.g.xml")
-        Dim saved As Byte() = If(IO.File.Exists(file), IO.File.ReadAllBytes(file), Nothing)
+        Dim layout = Path.Combine(Application.StartupPath, "Layouts", "S00F_ThueSuat.g.xml")
+        Dim saved As Byte() = If(File.Exists(layout), File.ReadAllBytes(layout), Nothing)
         Sql("delete from S00T_ThueSuat where MaThue = @p0", "LOT1")
         Sql("insert into S00T_ThueSuat (MaThue, TenThue_V, ThueSuat) values (@p0, @p1, 5)", "LOT1", "Thuế bố cục")
         Try
@@ -23,7 +23,7 @@ Public Class LayoutTests
             Assert.Equal(234, g.Cols("TenThue_V").Width)
             Assert.False(g.Cols("TenThue_E").Visible)
         Finally
-            If saved Is Nothing Then IO.File.Delete(file) Else IO.File.WriteAllBytes(file, saved)
+            If saved Is Nothing Then File.Delete(layout) Else File.WriteAllBytes(layout, saved)
         End Try
     End Sub
 

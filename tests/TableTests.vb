@@ -14,7 +14,7 @@ Public Class TableTests
         Return String.Join(",", Sql("select MaBan from S00T_Ban where MaKV = @p0 order by MaBan", area).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
     End Function
 
-    Private Shared Function OpenTables(area As String) As S00F_Ban
+    Private Function OpenTables(area As String) As S00F_Ban
         Dim f = CType(OpenFromMenu("Button19"), S00F_Ban)
         Ctl(Of sg_ComboTwoCol)(f, "cboMaKV").aaValueCode = area
         Return f
@@ -69,6 +69,7 @@ Public Class TableTests
         add.PerformClick()
         code.aaText = "BT1"
         add.PerformClick()
+        code.aaText = "BT1"
         add.PerformClick()
         Ctl(Of sg_TextBox)(f, "txtKyHieu").aaText = "BT"
         Ctl(Of sg_TextBox)(f, "txtChieuDai").aaText = "0"
@@ -83,13 +84,17 @@ Public Class TableTests
         Assert.Equal("BT1", Tables("KVT_B2"))
 
         Messages.Clear()
-        Ctl(Of sg_ComboTwoCol)(f, "cboMaKV").aaSelectIndex = -1
+        Dim area = Ctl(Of sg_ComboTwoCol)(f, "cboMaKV")
+        ' A bound combo keeps its first row on the first -1 (as in .NET), so it is set twice.
+        area.aaSelectIndex = -1
+        area.aaSelectIndex = -1
+        Assert.Equal("", area.aaValueCode)
         code.aaText = "BT2"
         add.PerformClick()
         range.PerformClick()
         Assert.Equal({"Bạn chưa chọn khu vực" & vbCrLf, "Bạn chưa chọn khu vực" & vbCrLf}, Messages)
 
-        Ctl(Of sg_ComboTwoCol)(f, "cboMaKV").aaValueCode = "KVT_B2"
+        area.aaValueCode = "KVT_B2"
         Answer("No", "No")
         PickTable(f, "BT1")
         Press(f, Keys.F5)

@@ -14,6 +14,17 @@ Public MustInherit Class UiTest
     Private ReadOnly dialogs As New List(Of KeyValuePair(Of Type, Action(Of Form)))
     Private WithEvents answerer As New Timer With {.Interval = 50}
 
+    Shared Sub New()
+        ' Under the test host the program's folder (Application.StartupPath) is the host's: the Excel template
+        ' that the build puts beside the program goes there too.
+        Dim template = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BaoCao", "Excels", "DanhMucBanHang.xls")
+        Dim target = IO.Path.Combine(Application.StartupPath, "BaoCao", "Excels", "DanhMucBanHang.xls")
+        If Not IO.File.Exists(target) Then
+            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(target))
+            IO.File.Copy(template, target)
+        End If
+    End Sub
+
     Protected Sub New()
         answerer.Start()
     End Sub

@@ -53,8 +53,9 @@ CREATE TABLE S00T_DMBangGia (MaBG VARCHAR(50) NOT NULL PRIMARY KEY, TenBG_V VARC
 CREATE TABLE S00T_BangGia (MaHang VARCHAR(50) NOT NULL PRIMARY KEY
 ) DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_unicode_ci;
 
+-- Hours and minutes are kept as the combos' string codes, which LoadData selects by SelectedValue.
 CREATE TABLE S00T_ChuongTrinhGioVang (Ma VARCHAR(50) NOT NULL PRIMARY KEY, TuNgay DATETIME, DenNgay DATETIME,
-  GioBatDau INT, PhutBatDau INT, GioKetThuc INT, PhutKetThuc INT, SoPhutSom INT, SoPhutTre INT, SuDung BOOLEAN,
+  GioBatDau VARCHAR(2), PhutBatDau VARCHAR(2), GioKetThuc VARCHAR(2), PhutKetThuc VARCHAR(2), SoPhutSom INT, SoPhutTre INT, SuDung BOOLEAN,
   MaBG VARCHAR(50), Thu02 BOOLEAN, Thu03 BOOLEAN, Thu04 BOOLEAN, Thu05 BOOLEAN, Thu06 BOOLEAN, Thu07 BOOLEAN,
   ChuNhat BOOLEAN
 ) DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_unicode_ci;

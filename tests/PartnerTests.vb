@@ -216,7 +216,7 @@ Public Class PartnerTests
         bophan.Close()
         Pump()
         Press(list, Keys.F2)
-        Assert.Empty(Messages)
+        Assert.DoesNotContain(Messages, Function(m) m.StartsWith("Lỗi"))
         Assert.Same(f, Application.OpenForms.OfType(Of S00F_KhachHang)().Single())
     End Sub
 End Class

@@ -1,12 +1,6 @@
 Public Class CatalogueComboTests
     Inherits UiTest
 
-    ' Types into a cell as the user does: the new-row line (row = g.Rows.Count) first adds a row.
-    Private Shared Sub TypeIn(g As sg_Controls.sg_Grid, row As Integer, col As String, text As String)
-        g.StartEditing(row, g.Cols(col).Index)
-        g.Editor.Text = text
-    End Sub
-
     ' Opens the cell's combo editor and picks an item, which goes into the cell.
     Private Shared Function Pick(g As sg_Controls.sg_Grid, row As Integer, col As String, item As String) As ComboBox
         g.StartEditing(row, g.Cols(col).Index)
@@ -14,21 +8,6 @@ Public Class CatalogueComboTests
         If item IsNot Nothing Then cb.SelectedIndex = cb.FindStringExact(item)
         Return cb
     End Function
-
-    Private Shared Function RowOf(g As sg_Controls.sg_Grid, col As String, code As String) As Integer
-        For i = 1 To g.Rows.Count - 1
-            If g(i, col).ToString = code Then Return i
-        Next
-        Return -1
-    End Function
-
-    ' Selects the row, answers the question and presses F5.
-    Private Sub Delete(f As Form, g As sg_Controls.sg_Grid, col As String, code As String, reply As String)
-        g.Row = RowOf(g, col, code)
-        Answer(reply)
-        Press(f, Keys.F5)
-        Assert.Contains("Bạn có chắc muốn xoá: " & code & " ?", Messages)
-    End Sub
 
     <Fact>
     Public Sub NhomHang_ParentGroupPrinterAndOrderNumber()
@@ -49,7 +28,7 @@ Public Class CatalogueComboTests
         Dim printers = Pick(g, r, "MayIn", Nothing)
         Assert.Same(Ctl(Of ComboBox)(f, "cboPrinter"), printers)
         Assert.Equal(Drawing.Printing.PrinterSettings.InstalledPrinters.Count, printers.Items.Count)
-        Delete(f, g, "MaNhom", "NHT2", "Yes")
+        DeleteWithF5(f, g, "MaNhom", "NHT2", "Yes")
         Assert.Equal(-1, RowOf(g, "MaNhom", "NHT2"))
         Press(f, Keys.F4)
         Assert.Contains("Lưu thành công!", Messages)
@@ -71,7 +50,7 @@ Public Class CatalogueComboTests
         TypeIn(g, r, "MaKV", "KVT1")
         TypeIn(g, r, "TenKV_V", "Khu thử")
         Assert.Same(Ctl(Of ComboBox)(f, "cboPrinter"), Pick(g, r, "MayIn", Nothing))
-        Delete(f, g, "MaKV", "KVT2", "Yes")
+        DeleteWithF5(f, g, "MaKV", "KVT2", "Yes")
         Press(f, Keys.F4)
         Assert.Contains("Lưu thành công!", Messages)
         Dim t = Sql("select TenKV_V, STTu, SuDung from S00T_KhuVuc where MaKV = @p0", "KVT1")
@@ -94,7 +73,7 @@ Public Class CatalogueComboTests
         Assert.Equal(24, hours.Items.Count)
         Dim minutes = Pick(g, r, "PhutBD", "45")
         Assert.Equal(12, minutes.Items.Count)
-        Delete(f, g, "MaThoiDiem", "TDT2", "Yes")
+        DeleteWithF5(f, g, "MaThoiDiem", "TDT2", "Yes")
         Press(f, Keys.F4)
         Assert.Contains("Lưu thành công!", Messages)
         Dim t = Sql("select TenThoiDiem_V, GioBD, PhutBD from S00T_ThoiDiem where MaThoiDiem = @p0", "TDT1")
@@ -115,7 +94,7 @@ Public Class CatalogueComboTests
         TypeIn(g, r, "MaThue", "TST1")
         TypeIn(g, r, "TenThue_V", "Thuế thử")
         TypeIn(g, r, "ThueSuat", "10")
-        Delete(f, g, "MaThue", "TST2", "Yes")
+        DeleteWithF5(f, g, "MaThue", "TST2", "Yes")
         Press(f, Keys.F4)
         Assert.Contains("Lưu thành công!", Messages)
         Dim t = Sql("select TenThue_V, ThueSuat from S00T_ThueSuat where MaThue = @p0", "TST1")
@@ -134,7 +113,7 @@ Public Class CatalogueComboTests
         TypeIn(g, r, "MaTyGia", "TGT1")
         TypeIn(g, r, "TenTyGia", "Tỷ giá thử")
         Assert.Equal(0D, CDec(g(r, "TyGia")))
-        Delete(f, g, "MaTyGia", "TGT2", "Yes")
+        DeleteWithF5(f, g, "MaTyGia", "TGT2", "Yes")
         Press(f, Keys.F4)
         Assert.Contains("Lưu thành công!", Messages)
         Dim t = Sql("select TenTyGia, TyGia from S00T_TyGia where MaTyGia = @p0", "TGT1")
@@ -149,7 +128,7 @@ Public Class CatalogueComboTests
         Sql("insert into S00T_ThueSuat (MaThue, TenThue_V, ThueSuat) values (@p0, @p1, 5)", "TSR2", "Thuế có sẵn")
         Dim f = OpenFromMenu("Button13")
         Dim g = Ctl(Of sg_Controls.sg_Grid)(f, "g")
-        Delete(f, g, "MaThue", "TSR2", "No")
+        DeleteWithF5(f, g, "MaThue", "TSR2", "No")
         Assert.True(RowOf(g, "MaThue", "TSR2") > 0)
         Dim r = g.Rows.Count
         TypeIn(g, r, "MaThue", "TSR 1")

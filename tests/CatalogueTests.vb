@@ -11,34 +11,13 @@ Public Class CatalogueTests
         New String() {"Button14", "S00T_NhomKH", "MaNhom", "TenNhom_V", "Mã nhóm "},
         New String() {"Button23", "S00T_NhomHangCha", "MaNhomCha", "TenNhomCha_V", "Mã nhóm  "}}
 
-    ' Types into a cell as the user does: the new-row line (row = g.Rows.Count) first adds a row.
-    Private Shared Sub Type(g As sg_Controls.sg_Grid, row As Integer, col As String, text As String)
-        g.StartEditing(row, g.Cols(col).Index)
-        g.Editor.Text = text
-    End Sub
-
     ' Adds a row on the new-row line with its code and name; returns its row.
     Private Shared Function AddRow(g As sg_Controls.sg_Grid, s As String(), code As String, name As String) As Integer
         Dim r = g.Rows.Count
-        Type(g, r, s(2), code)
-        Type(g, r, s(3), name)
+        TypeIn(g, r, s(2), code)
+        TypeIn(g, r, s(3), name)
         Return r
     End Function
-
-    Private Shared Function RowOf(g As sg_Controls.sg_Grid, col As String, code As String) As Integer
-        For i = 1 To g.Rows.Count - 1
-            If g(i, col).ToString = code Then Return i
-        Next
-        Return -1
-    End Function
-
-    ' Selects the row, answers the question and presses F5.
-    Private Sub Delete(f As Form, g As sg_Controls.sg_Grid, col As String, code As String, reply As String)
-        g.Row = RowOf(g, col, code)
-        Answer(reply)
-        Press(f, Keys.F5)
-        Assert.Contains("Bạn có chắc muốn xoá: " & code & " ?", Messages)
-    End Sub
 
     Private Shared Sub Clean(s As String(), ParamArray codes() As String)
         For Each c In codes
@@ -63,7 +42,7 @@ Public Class CatalogueTests
         Dim r = AddRow(g, s, added, "Thử " & added)
         Dim stt = If(order, CInt(g(r - 1, "STTu")) + 1, 0)
         If order Then Assert.Equal(stt, CInt(g(r, "STTu")))
-        Delete(f, g, s(2), deleted, "Yes")
+        DeleteWithF5(f, g, s(2), deleted, "Yes")
         Assert.Equal(-1, RowOf(g, s(2), deleted))
         Press(f, Keys.F4)
         Assert.Contains("Lưu thành công!", Messages)
@@ -108,7 +87,7 @@ Public Class CatalogueTests
         g(r, "KhoMacDinh") = True
         GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {EventArgs.Empty})
         Assert.False(CBool(g(RowOf(g, "MaKho", "KHOT2"), "KhoMacDinh")))
-        Delete(f, g, "MaKho", "KHOT3", "Yes")
+        DeleteWithF5(f, g, "MaKho", "KHOT3", "Yes")
         Press(f, Keys.F4)
         Assert.Contains("Lưu thành công!", Messages)
         Dim t = Sql("select MaKho from S00T_DMKho where KhoMacDinh = 1")
@@ -129,7 +108,7 @@ Public Class CatalogueTests
             Dim g = Ctl(Of sg_Controls.sg_Grid)(f, "g")
             AddRow(g, s, "QTT1", "Tốt")
             AddRow(g, s, bad, "Xấu")
-            Delete(f, g, s(2), "QTT2", "Yes")
+            DeleteWithF5(f, g, s(2), "QTT2", "Yes")
             Messages.Clear()
             Press(f, Keys.F4)
             Assert.Equal({s(4) & "không được chứa ký tự đặc biệt hay khoảng trắng."}, Messages.ToArray())
@@ -159,7 +138,7 @@ Public Class CatalogueTests
             Assert.StartsWith("Lưu thất bại!" & vbCrLf, Messages(0))
             Assert.Null(NameIn(s, "TRT1"))
             Assert.Equal("Có trước", NameIn(s, "TRT2"))
-            Type(g, r, s(2), "TRT3")
+            TypeIn(g, r, s(2), "TRT3")
             Press(f, Keys.F4)
             Assert.Equal("Lưu thành công!", Messages.Last())
             Assert.Equal("Mới 1", NameIn(s, "TRT1"))
@@ -178,7 +157,7 @@ Public Class CatalogueTests
             Dim f = OpenFromMenu(s(0))
             Dim g = Ctl(Of sg_Controls.sg_Grid)(f, "g")
             Dim n = g.Rows.Count
-            Delete(f, g, s(2), "KNT1", "No")
+            DeleteWithF5(f, g, s(2), "KNT1", "No")
             Assert.Equal(n, g.Rows.Count)
             Assert.True(RowOf(g, s(2), "KNT1") > 0)
             Press(f, Keys.F4)

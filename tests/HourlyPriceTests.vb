@@ -12,10 +12,6 @@ Public Class HourlyPriceTests
         Sql("insert into S00T_ThoiDiem values (@p0, @p1, @p2, 23, 59)", code, "Khung " & code, "Slot " & code)
     End Sub
 
-    Private Shared Function RowOf(g As sg_Grid, col As String, value As Object) As Integer
-        Return Enumerable.Range(1, g.Rows.Count - 1).First(Function(i) Object.Equals(g(i, col), value))
-    End Function
-
     Private Shared Function Holidays(d As Date) As Integer
         Return Sql("select * from S00T_ThietLapNgayLe where NgayLe >= @p0 and NgayLe < @p1", d, d.AddDays(1)).Rows.Count
     End Function

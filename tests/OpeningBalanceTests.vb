@@ -1,13 +1,6 @@
 Public Class OpeningBalanceTests
     Inherits UiTest
 
-    Private Shared Function RowOf(g As sg_Controls.sg_Grid, col As String, value As Object) As Integer
-        For i = 1 To g.Rows.Count - 1
-            If g(i, col).ToString = value.ToString Then Return i
-        Next
-        Return -1
-    End Function
-
     Private Shared Function Box(f As Form, name As String) As sg_Controls.sg_TextBox
         Return Ctl(Of sg_Controls.sg_TextBox)(f, name)
     End Function

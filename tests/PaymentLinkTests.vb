@@ -1,7 +1,7 @@
 Public Class PaymentLinkTests
     Inherits UiTest
 
-    Private Shared Function RowOf(g As sg_Controls.sg_Grid, ParamArray colValue() As String) As Integer
+    Private Shared Function RowWhere(g As sg_Controls.sg_Grid, ParamArray colValue() As String) As Integer
         For i = 1 To g.Rows.Count - 1
             Dim ok = True
             For k = 0 To colValue.Length - 1 Step 2
@@ -62,8 +62,8 @@ Public Class PaymentLinkTests
         Sql("insert into S00T_DMBangGia (MaBG, TenBG_V, TenBG_E) values (@p0, @p1, @p1)", "LKT1", "Giá LKT")
         Dim f = OpenFromMenu("Button22")
         Dim g = Ctl(Of sg_Controls.sg_Grid)(f, "g")
-        Dim r = RowOf(g, "MaKV", "LKT1", "MaThoiDiem", "LKT1")
-        Assert.True(RowOf(g, "MaKV", "LKT1", "MaThoiDiem", "LKT2") > 0)
+        Dim r = RowWhere(g, "MaKV", "LKT1", "MaThoiDiem", "LKT1")
+        Assert.True(RowWhere(g, "MaKV", "LKT1", "MaThoiDiem", "LKT2") > 0)
         Assert.False(g.StartEditing(r, g.Cols("TenKV").Index))
         g.StartEditing(r, g.Cols("TenBG").Index)
         Dim cb = CType(g.Editor, ComboBox)

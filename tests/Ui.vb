@@ -101,6 +101,28 @@ Public MustInherit Class UiTest
         dialogs.Clear()
     End Sub
 
+    ''' <summary>Types into a cell as the user does: the new-row line (row = g.Rows.Count) first adds a row.</summary>
+    Protected Shared Sub TypeIn(g As sg_Controls.sg_Grid, row As Integer, col As String, text As String)
+        g.StartEditing(row, g.Cols(col).Index)
+        g.Editor.Text = text
+    End Sub
+
+    ''' <summary>The first data row whose cell in col shows value.</summary>
+    Protected Shared Function RowOf(g As sg_Controls.sg_Grid, col As String, value As Object) As Integer
+        For i = 1 To g.Rows.Count - 1
+            If Convert.ToString(g(i, col)) = Convert.ToString(value) Then Return i
+        Next
+        Return -1
+    End Function
+
+    ''' <summary>Selects the row, answers the question and presses F5.</summary>
+    Protected Sub DeleteWithF5(f As Form, g As sg_Controls.sg_Grid, col As String, code As String, reply As String)
+        g.Row = RowOf(g, col, code)
+        Answer(reply)
+        Press(f, Keys.F5)
+        Assert.Contains("Bạn có chắc muốn xoá: " & code & " ?", Messages)
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         dialogs.Clear()
         For Each f In Application.OpenForms.Cast(Of Form)().Reverse().ToList()

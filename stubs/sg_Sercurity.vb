@@ -3,13 +3,12 @@
 Namespace sg_Sercurity
     Public Class sg_Sercurity
         Public User As String = ""
-        Public Lang As String = "v"
 
         Public Sub New()
         End Sub
 
         Public Sub New(ByVal user As String, ByVal lang As String)
-            Me.User = user : Me.Lang = lang
+            Me.User = user
         End Sub
 
         Public Sub aaSet_Control(ByVal form As Form, ByVal lang As String)

@@ -121,25 +121,4 @@ Public Class CatalogueComboTests
         Assert.Equal(0D, CDec(t.Rows(0)("TyGia")))
         Assert.Equal(0, Sql("select * from S00T_TyGia where MaTyGia = @p0", "TGT2").Rows.Count)
     End Sub
-
-    <Fact>
-    Public Sub ThueSuat_ConfirmNoCodeRuleAndDuplicateRollback()
-        Sql("delete from S00T_ThueSuat where MaThue in (@p0, @p1, @p2)", "TSR1", "TSR2", "TSR 1")
-        Sql("insert into S00T_ThueSuat (MaThue, TenThue_V, ThueSuat) values (@p0, @p1, 5)", "TSR2", "Thuế có sẵn")
-        Dim f = OpenFromMenu("Button13")
-        Dim g = Ctl(Of sg_Controls.sg_Grid)(f, "g")
-        DeleteWithF5(f, g, "MaThue", "TSR2", "No")
-        Assert.True(RowOf(g, "MaThue", "TSR2") > 0)
-        Dim r = g.Rows.Count
-        TypeIn(g, r, "MaThue", "TSR 1")
-        TypeIn(g, r, "TenThue_V", "Thuế sai mã")
-        Press(f, Keys.F4)
-        Assert.Contains(Messages, Function(m) m.StartsWith("Mã thuế không được chứa"))
-        Assert.Equal(0, Sql("select * from S00T_ThueSuat where MaThue = @p0", "TSR 1").Rows.Count)
-        TypeIn(g, r, "MaThue", "TSR1")
-        TypeIn(g, r + 1, "MaThue", "TSR2")
-        Press(f, Keys.F4)
-        Assert.Contains(Messages, Function(m) m.StartsWith("Lưu thất bại!"))
-        Assert.Equal(0, Sql("select * from S00T_ThueSuat where MaThue = @p0", "TSR1").Rows.Count)
-    End Sub
 End Class

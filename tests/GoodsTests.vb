@@ -19,7 +19,7 @@ Public Class GoodsTests
     End Sub
 
     Private Shared Sub Goods(code As String, name As String, group As String, kind As Integer)
-        Sql("insert into S00T_HangHoa (MaHang, TenHang_V, TenHang_E, DVT, NhomHang, NgayTao, SuDung, LoaiHH) values (@p0, @p1, @p1, 'Cái', @p2, now(), 1, @p3)", code, name, group, kind)
+        Sql("insert into S00T_HangHoa (MaHang, TenHang_V, TenHang_E, DVT, NhomHang, NgayTao, SuDung, LoaiHH) values (@p0, @p1, @p1, @p4, @p2, now(), 1, @p3)", code, name, group, kind, "Cái")
     End Sub
 
     Private Shared Sub Group(code As String, name As String)
@@ -33,7 +33,7 @@ Public Class GoodsTests
     End Sub
 
     Private Shared Function Counter() As Integer
-        Return CInt(Sql("select GiaTri from SYS_Counter where MaCounter = 'HangHoa'").Rows(0)(0))
+        Return CInt(Sql("select GiaTri from SYS_Counter where MaCounter = @p0", "HangHoa").Rows(0)(0))
     End Function
 
     <Fact>
@@ -83,7 +83,7 @@ Public Class GoodsTests
         DropGoods("GTK%")
         Group("GTKN", "Nhóm GTK")
         Goods("GTK_DUP", "GTK có rồi", "GTKN", 1)
-        Sql("update SYS_Counter set MaCounter = 'GTK_HangHoa' where MaCounter = 'HangHoa'")
+        Sql("update SYS_Counter set MaCounter = @p0 where MaCounter = @p1", "GTK_HangHoa", "HangHoa")
         Try
             Dim f = OpenFromMenu("Button2")
             Dim code = Ctl(Of sg_TextBox)(f, "txtMaHang")
@@ -100,14 +100,14 @@ Public Class GoodsTests
             Ctl(Of sg_ComboTwoCol)(f, "cboNhomHang").aaValueCode = "GTKN"
             Press(f, Keys.F4)
             Assert.StartsWith("Lưu thất bại!", Messages.Last())
-            Assert.Equal("GTK có rồi", Sql("select TenHang_V from S00T_HangHoa where MaHang = 'GTK_DUP'").Rows(0)(0))
+            Assert.Equal("GTK có rồi", Sql("select TenHang_V from S00T_HangHoa where MaHang = @p0", "GTK_DUP").Rows(0)(0))
 
             code.aaText = "GTK_2"
             Press(f, Keys.F4)
             Assert.Equal("Lưu thành công!", Messages.Last())
-            Assert.Equal("GTK Trà", Sql("select TenHang_V from S00T_HangHoa where MaHang = 'GTK_2'").Rows(0)(0))
+            Assert.Equal("GTK Trà", Sql("select TenHang_V from S00T_HangHoa where MaHang = @p0", "GTK_2").Rows(0)(0))
         Finally
-            Sql("update SYS_Counter set MaCounter = 'HangHoa' where MaCounter = 'GTK_HangHoa'")
+            Sql("update SYS_Counter set MaCounter = @p0 where MaCounter = @p1", "HangHoa", "GTK_HangHoa")
         End Try
     End Sub
 
@@ -161,7 +161,7 @@ Public Class GoodsTests
         Assert.Equal({"GTQ_MON2", "GTQ Nước", "1", "True"}, picked.Select(Function(x) x.ToString()).ToArray())
         Assert.Equal({"", ""}, own.Select(Function(x) x.ToString()).ToArray())
         Assert.Equal("Lưu thành công!", Messages.Last())
-        Dim saved = Sql("select MaMon, SoLuong from S00T_HangHoa_GoiMonNhanh where MaHang = 'GTQ_TP'")
+        Dim saved = Sql("select MaMon, SoLuong from S00T_HangHoa_GoiMonNhanh where MaHang = @p0", "GTQ_TP")
         Assert.Equal(1, saved.Rows.Count)
         Assert.Equal("GTQ_MON2", saved.Rows(0)("MaMon"))
         Assert.Equal(1D, CDec(saved.Rows(0)("SoLuong")))

@@ -203,7 +203,8 @@ Public Class PartnerTests
         Assert.DoesNotContain(Application.OpenForms.OfType(Of S00F_BK_KhachHang)(), Function(l) l.Visible)
     End Sub
 
-    ' Issue 10, item 4: after another window closed, F2 again brings the open record window to the front.
+    ' Issue 10, item 4: after another window closed, F2 again finds the open record window, with no error and no
+    ' second window (Xvfb has no window manager, so that it comes to the front can't be seen here).
     <Fact>
     Public Sub SecondF2AfterAnotherWindowClosedActivatesTheSameRecord()
         Sql("delete from S00T_KhachHang where MaKH like @p0", "KHT_F%")

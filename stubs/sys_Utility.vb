@@ -145,8 +145,8 @@ Namespace sys_Utility
         Inherits Form
         Public Event aaItemSelected(ByVal dr As DataRow, ByVal Multi As Boolean)
         Public Event aaFormClose()
-        Public WithEvents txtSearch As New TextBox
-        Public WithEvents grdList As New DataGridView
+        Private WithEvents txtSearch As New TextBox
+        Private WithEvents grdList As New DataGridView
         Private dv As DataView
         Private sCols() As String
 
@@ -205,7 +205,7 @@ Namespace sys_Utility
             Close()
         End Sub
 
-        Public Sub FormSearch_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+        Private Sub FormSearch_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
             If e.KeyCode = Keys.Enter Then
                 e.Handled = True : ChonDong()
             ElseIf e.KeyCode = Keys.Escape Then

@@ -32,15 +32,11 @@ Public Class GoodsTests
         Sql("delete from S00T_HangHoa where MaHang like @p0 or TenHang_V like @p0", pattern)
     End Sub
 
-    Private Shared Function Counter() As Integer
-        Return CInt(Sql("select GiaTri from SYS_Counter where MaCounter = @p0", "HangHoa").Rows(0)(0))
-    End Function
-
     <Fact>
     Public Sub GoodsCreateWithCounterEditDelete()
         DropGoods("GTC%")
         Group("GTCN", "Nhóm GTC")
-        Dim n = Counter()
+        Dim n = Counter("HangHoa")
         Dim f = OpenFromMenu("Button2")
         Dim code = Ctl(Of sg_TextBox)(f, "txtMaHang")
         Assert.Equal("HH" & (n + 1).ToString("00000"), code.aaText)
@@ -58,7 +54,7 @@ Public Class GoodsTests
         Assert.Equal(1, saved.Rows.Count)
         Assert.Equal(code.aaText, saved.Rows(0)("MaHang"))
         Assert.Equal({"Ly", "GTCN", "1"}, {saved.Rows(0)("DVT"), saved.Rows(0)("NhomHang"), saved.Rows(0)("LoaiHH").ToString()})
-        Assert.Equal(n + 1, Counter())
+        Assert.Equal(n + 1, Counter("HangHoa"))
 
         Press(f, Keys.F2)
         Ctl(Of sg_TextBox)(f, "txtTenHang_V").aaText = "GTC Cà phê sữa"
@@ -133,16 +129,16 @@ Public Class GoodsTests
                     title = Ctl(Of Label)(d, "lblMaHang").Text
                     OnDialog(Of sys_Utility.FormSearch)(
                         Sub(s)
-                            listed = s.grdList.Rows.Count
-                            s.txtSearch.Text = "GTQ_MON2"
-                            s.FormSearch_KeyDown(s, New KeyEventArgs(Keys.Enter))
+                            listed = s.Controls.OfType(Of DataGridView)().Single().Rows.Count
+                            s.Controls.OfType(Of TextBox)().Single().Text = "GTQ_MON2"
+                            Press(s, Keys.Enter)
                         End Sub)
                     g.StartEditing(r, g.Cols("MaMon").Index)
                     g.Editor.Text = "GTQ_MO"
                     Raise(g.Editor, "KeyDown", New KeyEventArgs(Keys.Enter))
                     picked = {g(r, "MaMon"), g(r, "TenMon"), g(r, "SoLuong"), g.Col = g.Cols("SoLuong").Index}
 
-                    OnDialog(Of sys_Utility.FormSearch)(Sub(s) s.FormSearch_KeyDown(s, New KeyEventArgs(Keys.Escape)))
+                    OnDialog(Of sys_Utility.FormSearch)(Sub(s) Press(s, Keys.Escape))
                     g.StartEditing(r + 1, g.Cols("MaMon").Index)
                     g.Editor.Text = "GTQ_TP"
                     Raise(g.Editor, "KeyDown", New KeyEventArgs(Keys.Enter))
@@ -166,17 +162,6 @@ Public Class GoodsTests
         Assert.Equal("GTQ_MON2", saved.Rows(0)("MaMon"))
         Assert.Equal(1D, CDec(saved.Rows(0)("SoLuong")))
     End Sub
-
-    Private Shared ReadOnly ExportFile As String = Path.Combine(Application.StartupPath, "BaoCao", "Excels", "Data", "DanhMucBanHang.xls")
-
-    ' The exported file, read while the export may still hold it open.
-    Private Shared Function ReadExport() As Byte()
-        If Not File.Exists(ExportFile) Then Return New Byte() {}
-        Using fs As New FileStream(ExportFile, FileMode.Open, FileAccess.Read, FileShare.ReadWrite), ms As New MemoryStream
-            fs.CopyTo(ms)
-            Return ms.ToArray()
-        End Using
-    End Function
 
     Private Sub Search(code As String, Optional rawMaterials As Boolean = True)
         OnDialog(Of S00F_DKL_HangHoa)(

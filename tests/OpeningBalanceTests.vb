@@ -40,10 +40,6 @@ Public Class OpeningBalanceTests
         Sql("insert into S00T_HinhThucTT (Ma, Ten_V) values (@p0, @p1)", code, "Hình thức " & code)
     End Sub
 
-    Private Shared Function Counter() As Integer
-        Return CInt(Sql("select GiaTri from SYS_Counter where MaCounter = @p0", "CongNoDK").Rows(0)(0))
-    End Function
-
     <Fact>
     Public Sub TonKho_AddEditDeleteWithSums()
         MakeGoods("TKT1")
@@ -98,7 +94,7 @@ Public Class OpeningBalanceTests
         Dim ct = Box(f, "txtMaCT"), kh = Combo(f, "cboMaKH")
         Assert.Equal("PhaiThu", Combo(f, "cboLoaiCN").aaValueCode)
         Assert.False(ct.Enabled)
-        Dim code = ct.aaText, n = Counter()
+        Dim code = ct.aaText, n = Counter("CongNoDK")
         kh.aaValueCode = "CNT2"
         Assert.Equal("", kh.aaValueCode)
         kh.aaValueCode = "CNT1"
@@ -109,7 +105,7 @@ Public Class OpeningBalanceTests
         Assert.Equal(code, t.Rows(0)("MaCT"))
         Assert.Equal(2000000D, CDec(t.Rows(0)("SoTien")))
         Assert.Equal(Now.Year, CInt(t.Rows(0)("Nam")))
-        Assert.Equal(n + 1, Counter())
+        Assert.Equal(n + 1, Counter("CongNoDK"))
         Assert.NotEqual(code, ct.aaText)
         Dim id = t.Rows(0)("ID")
         PressOn(f, id, Keys.F2)
@@ -120,7 +116,7 @@ Public Class OpeningBalanceTests
         Assert.Equal(1, t.Rows.Count)
         Assert.Equal(code, t.Rows(0)("MaCT"))
         Assert.Equal(2500000D, CDec(t.Rows(0)("SoTien")))
-        Assert.Equal(n + 1, Counter())
+        Assert.Equal(n + 1, Counter("CongNoDK"))
         Answer("Yes")
         PressOn(f, id, Keys.F5)
         Assert.Contains("Bạn có chắc muốn xoá chứng từ: " & code & " ?", Messages)
@@ -177,7 +173,7 @@ Public Class OpeningBalanceTests
 
         MakePartner("CNT3", 4)
         f = OpenFromMenu("Button6")
-        Dim code = Box(f, "txtMaCT").aaText, n = Counter()
+        Dim code = Box(f, "txtMaCT").aaText, n = Counter("CongNoDK")
         Sql("insert into S00T_DKCongNoCT (LoaiCN, MaCT, MaKH, SoTien, Nam) values (@p0, @p1, @p2, 1000, @p3)", "PhaiThu", code, "CNT3", Now.Year)
         Combo(f, "cboLoaiCN").aaValueCode = "PhaiTra"
         Combo(f, "cboLoaiCN").aaValueCode = "PhaiThu"
@@ -186,7 +182,7 @@ Public Class OpeningBalanceTests
         Add(f)
         Assert.Contains("Đã tồn tại chứng từ này trên lưới." & vbCrLf, Messages)
         Assert.Equal(1, Sql("select ID from S00T_DKCongNoCT where MaKH = @p0", "CNT3").Rows.Count)
-        Assert.Equal(n, Counter())
+        Assert.Equal(n, Counter("CongNoDK"))
 
         MakeMethod("DKT2")
         f = OpenFromMenu("Button15")

@@ -32,7 +32,7 @@ Public Class PartnerTests
 
     Private Shared Sub SelectRow(list As Form, code As String)
         Dim g = Ctl(Of sg_Grid)(list, "g")
-        g.Row = Enumerable.Range(1, g.Rows.Count - 1).First(Function(i) CStr(g(i, "MaKH")) = code)
+        g.Row = RowOf(g, "MaKH", code)
     End Sub
 
     <Fact>
@@ -181,19 +181,16 @@ Public Class PartnerTests
         Press(list, Keys.F8)
         Assert.Empty(Messages)
         Dim company = Sql("select CompanyName, CompanyAddress, Tel from S00T_CongTy order by ID limit 1").Rows(0)
-        Dim file = IO.Path.Combine(Application.StartupPath, "BaoCao", "Excels", "Data", "DanhMucBanHang.xls")
-        Using fs As New IO.FileStream(file, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
-            Dim sh = New NPOI.HSSF.UserModel.HSSFWorkbook(fs).GetSheetAt(0)
-            For i = 0 To 2
-                Assert.Equal(CStr(company(i)), sh.GetRow(i).GetCell(0).StringCellValue)
-            Next
-            For i = 1 To 3
-                Assert.Equal(i.ToString, sh.GetRow(13 + i).GetCell(0).StringCellValue)
-                Assert.Equal("KHT_X" & i, sh.GetRow(13 + i).GetCell(1).StringCellValue)
-                Assert.Equal("PTT5 " & i, sh.GetRow(13 + i).GetCell(2).StringCellValue)
-            Next
-            Assert.Equal("", Convert.ToString(sh.GetRow(17)?.GetCell(1)))
-        End Using
+        Dim sh = New NPOI.HSSF.UserModel.HSSFWorkbook(New IO.MemoryStream(ReadExport())).GetSheetAt(0)
+        For i = 0 To 2
+            Assert.Equal(CStr(company(i)), sh.GetRow(i).GetCell(0).StringCellValue)
+        Next
+        For i = 1 To 3
+            Assert.Equal(i.ToString, sh.GetRow(13 + i).GetCell(0).StringCellValue)
+            Assert.Equal("KHT_X" & i, sh.GetRow(13 + i).GetCell(1).StringCellValue)
+            Assert.Equal("PTT5 " & i, sh.GetRow(13 + i).GetCell(2).StringCellValue)
+        Next
+        Assert.Equal("", Convert.ToString(sh.GetRow(17)?.GetCell(1)))
     End Sub
 
     <Fact>

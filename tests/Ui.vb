@@ -123,6 +123,21 @@ Public MustInherit Class UiTest
         Assert.Contains("Bạn có chắc muốn xoá: " & code & " ?", Messages)
     End Sub
 
+    ''' <summary>The next number of an automatic-code key, as the program's counter table holds it.</summary>
+    Protected Shared Function Counter(key As String) As Integer
+        Return CInt(Sql("select GiaTri from SYS_Counter where MaCounter = @p0", key).Rows(0)(0))
+    End Function
+
+    ''' <summary>The exported list, read while the export may still hold it open; empty when there is none.</summary>
+    Protected Shared Function ReadExport() As Byte()
+        Dim file = IO.Path.Combine(Application.StartupPath, "BaoCao", "Excels", "Data", "DanhMucBanHang.xls")
+        If Not IO.File.Exists(file) Then Return New Byte() {}
+        Using fs As New IO.FileStream(file, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite), ms As New IO.MemoryStream
+            fs.CopyTo(ms)
+            Return ms.ToArray()
+        End Using
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         dialogs.Clear()
         For Each f In Application.OpenForms.Cast(Of Form)().Reverse().ToList()

@@ -11,10 +11,6 @@ Public Class VipTests
         Return Sql("select * from S00T_TheVip where MaThe = @p0", code)
     End Function
 
-    Private Shared Function Counter() As Integer
-        Return CInt(Sql("select GiaTri from SYS_Counter where MaCounter = @p0", "DoiTac").Rows(0)(0))
-    End Function
-
     Private Shared Sub AddCard(code As String, name As String, used As Boolean)
         Sql("insert into S00T_TheVip (MaThe, TenThe, NgayTao, TuNgay, DenNgay, ChietKhau, SuDung) values (@p0, @p1, @p2, @p2, @p2, 5, @p3)",
             code, name, Date.Now, used)
@@ -23,7 +19,7 @@ Public Class VipTests
     <Fact>
     Public Sub CreateEditAndDeleteACard()
         Sql("delete from S00T_TheVip where TenThe like @p0", "VIPT1%")
-        Dim before = Counter()
+        Dim before = Counter("DoiTac")
         Dim f = OpenFromMenu("Button16")
         Dim code = Txt(f, "txtMaThe")
         Assert.False(code.Enabled)
@@ -32,7 +28,7 @@ Public Class VipTests
         Txt(f, "txtChietKhau").aaText = "10"
         Press(f, Keys.F4)
         Assert.Equal("Lưu thành công!", Messages.Last())
-        Assert.Equal(before + 1, Counter())
+        Assert.Equal(before + 1, Counter("DoiTac"))
         Assert.Equal("VIP" & (before + 1).ToString("00000"), code.aaText)
         Dim r = Card(code.aaText).Rows(0)
         Assert.Equal("VIPT1 thẻ vàng", r("TenThe"))
@@ -45,7 +41,7 @@ Public Class VipTests
         Press(f, Keys.F4)
         Assert.Equal("Lưu thành công!", Messages.Last())
         Assert.Equal("VIPT1 thẻ bạc", Card(code.aaText).Rows(0)("TenThe"))
-        Assert.Equal(before + 1, Counter())
+        Assert.Equal(before + 1, Counter("DoiTac"))
 
         Answer("Yes")
         Press(f, Keys.F5)

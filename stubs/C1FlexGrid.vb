@@ -355,6 +355,7 @@ Namespace C1.Win.C1FlexGrid
         Private tbl As DataTable
         Private mCols As ColumnCollection, mRows As RowCollection, mStyles As CellStyleCollection
         Friend busy As Boolean
+        Private applying As Boolean
         Private noRow As Integer = -1, noCol As Integer = -1
         Private edNew As Control, edCur As Control, edParent As Control, edR As Integer, edC As Integer
         Private mAddNew, mEdit As Boolean, mExtend As Boolean
@@ -634,6 +635,7 @@ Namespace C1.Win.C1FlexGrid
 
         Friend Sub ApplyCols()
             Dim last As DataGridViewColumn = Nothing
+            applying = True
             For i As Integer = 0 To mCols.Count - 1
                 Dim k As Column = mCols(i), fixed As Boolean = i < mCols.Fixed
                 k.c.Frozen = fixed
@@ -645,6 +647,7 @@ Namespace C1.Win.C1FlexGrid
                 If k.c.Visible AndAlso Not fixed Then last = k.c
             Next
             If mExtend AndAlso last IsNot Nothing Then last.AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+            applying = False
         End Sub
 
         Private Function NewRow(ByVal tag As Object) As DataGridViewRow
@@ -855,8 +858,8 @@ Namespace C1.Win.C1FlexGrid
             MyBase.OnLeave(e)
         End Sub
         Private Sub v_ColumnWidthChanged(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs) Handles v.ColumnWidthChanged
-            ' A column that the user drags keeps its new width, so that SaveFormatGrid saves it.
-            If Control.MouseButtons = MouseButtons.Left AndAlso e.Column.Index < mCols.Count Then mCols(e.Column.Index).w = e.Column.Width
+            ' A width that the user sets is kept, so that SaveFormatGrid saves it; not those that ApplyCols sets or the filled last column's.
+            If Not applying AndAlso e.Column.AutoSizeMode <> DataGridViewAutoSizeColumnMode.Fill AndAlso e.Column.Index < mCols.Count Then mCols(e.Column.Index).w = e.Column.Width
         End Sub
         Private Sub v_Click(ByVal sender As Object, ByVal e As EventArgs) Handles v.Click
             OnClick(e)
@@ -907,6 +910,13 @@ Namespace C1.Win.C1FlexGrid
             Protected Overrides Function SetCurrentCellAddressCore(ByVal c As Integer, ByVal r As Integer, ByVal anchor As Boolean, ByVal validate As Boolean, ByVal mouse As Boolean) As Boolean
                 If c >= 0 AndAlso c < g.Cols.Fixed AndAlso g.NextCol(-1) >= 0 Then c = g.NextCol(-1)
                 Return MyBase.SetCurrentCellAddressCore(c, r, anchor, validate, mouse)
+            End Function
+            ' A function key typed in a cell editor goes on to the form (KeyPreview), as when the grid itself has focus:
+            ' Mono's DataGridView keeps it from the grid's parents.
+            Protected Overrides Function ProcessKeyPreview(ByRef m As Message) As Boolean
+                Dim k As Keys = CType(m.WParam.ToInt32, Keys) And Keys.KeyCode
+                If m.Msg = &H100 AndAlso k >= Keys.F1 AndAlso k <= Keys.F24 Then Return g.ProcessKeyPreview(m)
+                Return MyBase.ProcessKeyPreview(m)
             End Function
             Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
                 Return g.DoKey(keyData) OrElse MyBase.ProcessDialogKey(keyData)

@@ -56,6 +56,23 @@ Public Class CatalogueTests
         AddDeleteSave(Screens(0), "BPT1", "BPT2")
     End Sub
 
+    ' F4 typed while the name is still in the cell editor reaches the screen, which ends the edit and saves.
+    <Fact>
+    Public Sub BoPhan_F4TypedInTheCellEditorSaves()
+        Dim s = Screens(0)
+        Clean(s, "BPT3")
+        Dim g = Ctl(Of sg_Controls.sg_Grid)(OpenFromMenu(s(0)), "g")
+        AddRow(g, s, "BPT3", "Kế toán")
+        Dim ed = g.Editor
+        ed.Focus()
+        ' As the message loop hands a key on: the focused control pre-processes it, then its window procedure runs.
+        Dim m = Message.Create(ed.Handle, &H100, New IntPtr(Keys.F4), IntPtr.Zero)
+        If Not ed.PreProcessMessage(m) Then GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ed, {m})
+        Pump()
+        Assert.Contains("Lưu thành công!", Messages)
+        Assert.Equal("Kế toán", NameIn(s, "BPT3"))
+    End Sub
+
     <Fact>
     Public Sub ChiPhi_AddDeleteSave()
         AddDeleteSave(Screens(1), "CPT1", "CPT2")

@@ -13,7 +13,8 @@ Public Class LayoutTests
             Dim f = OpenFromMenu("Button13")
             Dim g = Ctl(Of sg_Controls.sg_Grid)(f, "g")
             Assert.True(g.Cols("TenThue_E").Visible)
-            g.Cols("TenThue_V").Width = 234
+            ' TenThue_V's width is set on the grid's own column, as when the user drags its border.
+            g.Controls.OfType(Of DataGridView)().First().Columns(g.Cols("TenThue_V").Index).Width = 234
             g.Cols("TenThue_E").Width = 2
             Press(f, Keys.F11)
             f.Close()

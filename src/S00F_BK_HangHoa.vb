@@ -59,6 +59,7 @@ Public Class S00F_BK_HangHoa
             FormatNumExcel = objDanhMuc.GetThamSoHeThong("FormatNumExcel")
             formatNumReport = objDanhMuc.GetThamSoHeThong("FormatNumReport")
         Catch ex As Exception
+            MsgBox("Lỗi: " & vbCrLf & ex.Message, MsgBoxStyle.OkOnly, "Thong Bao")
             Me.Close()
         End Try
     End Sub
@@ -126,8 +127,9 @@ Public Class S00F_BK_HangHoa
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
-            ' Excel is also released on error so no instance is left running.
-            tmp.CreateTemplate_Destroy(oExcel, wBook, wSheets)
+            ' Excel is also released on error so no instance is left running; before the first
+            ' export there is none.
+            If tmp IsNot Nothing Then tmp.CreateTemplate_Destroy(oExcel, wBook, wSheets)
             MessageBox.Show("Lỗi: " & vbCrLf & ex.Message, "Thong Bao", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -297,7 +299,7 @@ Public Class S00F_BK_HangHoa
             FormatGrid()
             g.Redraw = True
         Catch ex As Exception
-
+            g.Redraw = True
         End Try
     End Sub
 

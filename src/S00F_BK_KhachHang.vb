@@ -64,6 +64,7 @@ Public Class S00F_BK_KhachHang
             FormatNumExcel = objDanhMuc.GetThamSoHeThong("FormatNumExcel")
             formatNumReport = objDanhMuc.GetThamSoHeThong("FormatNumReport")
         Catch ex As Exception
+            MsgBox("Lỗi: " & vbCrLf & ex.Message, MsgBoxStyle.OkOnly, "Thong Bao")
             Me.Close()
         End Try
     End Sub
@@ -150,7 +151,7 @@ Public Class S00F_BK_KhachHang
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
-            tmp.CreateTemplate_Destroy(oExcel, wBook, wSheets)
+            If tmp IsNot Nothing Then tmp.CreateTemplate_Destroy(oExcel, wBook, wSheets)
             MessageBox.Show("Lỗi: " & vbCrLf & ex.Message, "Thong Bao", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -265,11 +266,13 @@ Public Class S00F_BK_KhachHang
             g.Redraw = False
             ' Quotes are doubled to keep the DataView filter syntax valid. An empty box gives like
             ' '%%', which matches every row. The filter only narrows the grid, not dtExcel. Errors
-            ' are ignored, such as dtFind still being Nothing before any search.
+            ' are ignored, such as dtFind still being Nothing before any search, but the grid is
+            ' drawn again.
             dtFind.DefaultView.RowFilter = "MaKH like '%" & Replace(txtMaKH.aaText, "'", "''") & "%' and TenKH_V like '%" & Replace(txtTenKH.aaText, "'", "''") & "%'"
             FormatGrid()
             g.Redraw = True
         Catch ex As Exception
+            g.Redraw = True
         End Try
     End Sub
 

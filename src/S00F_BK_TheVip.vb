@@ -53,6 +53,7 @@ Public Class S00F_BK_TheVip
                 Me.Close()
             End If
         Catch ex As Exception
+            MsgBox("Lỗi: " & vbCrLf & ex.Message, MsgBoxStyle.OkOnly, "Thong Bao")
             Me.Close()
         End Try
     End Sub

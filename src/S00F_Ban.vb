@@ -111,10 +111,10 @@ Public Class S00F_Ban
                                    ByVal e As System.Windows.Forms.FormClosingEventArgs) _
                                        Handles Me.FormClosing
 
-        ' GetChanges returns Nothing when no row is Unchanged. So an empty dtInfo also triggers
-        ' the prompt, just like pending edits do.
-        If dtInfo.GetChanges(DataRowState.Unchanged) Is Nothing OrElse _
-                        dtInfo.GetChanges(DataRowState.Unchanged).Rows.Count <> dtInfo.Rows.Count Then
+        ' dtInfo is Nothing when loading failed and Load closed the form. Otherwise any added,
+        ' changed or deleted row triggers the prompt.
+        If dtInfo Is Nothing Then Exit Sub
+        If dtInfo.GetChanges() IsNot Nothing Then
             If MessageBox.Show(IIf(lg.ToLower = "v", MsgCloseV, MsgCloseE), IIf(lg.ToLower = "v", MsgTitleV, MsgTitleE), _
                 MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                 e.Cancel = True
@@ -170,7 +170,8 @@ Public Class S00F_Ban
     End Sub
 
     Private Sub txtMaBan_aaKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMaBan.aaKeyDown
-        If e.KeyCode = Keys.Enter Then
+        ' Enter adds the table while the add button is allowed.
+        If e.KeyCode = Keys.Enter And btnThemBan.Enabled And btnThemBan.Visible Then
             btnThemBan.Focus()
             btnThemBan_Click(Nothing, Nothing)
         End If
@@ -225,8 +226,8 @@ Public Class S00F_Ban
     End Sub
 
     ''' <summary>
-    ''' Writes the pending rows of dtInfo in one transaction. On any failure it rolls back and
-    ''' rethrows, so the caller shows the error.
+    ''' Writes the pending rows of dtInfo in one transaction. On any failure it rolls back, drops
+    ''' the pending rows and rethrows, so the caller shows the error.
     ''' </summary>
     Private Sub SaveData()
         Try
@@ -236,6 +237,8 @@ Public Class S00F_Ban
             o.CommitTransaction()
         Catch ex As Exception
             o.RollBackTransaction()
+            ' The rows that failed are dropped, so a later save does not send them again.
+            dtInfo.RejectChanges()
             Throw ex
         End Try
     End Sub
@@ -496,12 +499,15 @@ Public Class S00F_Ban
             If KiemTraQuyTacNhapMaChuongTrinh(mS, sError) = False Then
                 MsgBox("Mã bàn " & sError, MsgBoxStyle.OkOnly, "Thong Bao")
                 txtKyHieu.Focus()
+                ' None of the range is kept, so the caller's save writes nothing.
+                dtInfo.RejectChanges()
                 Exit Sub
             End If
 
             Dim sMsg As String = KiemTraTrungKhoa(mS, cboMaKV.aaValueCode)
             If sMsg <> "" Then
                 MsgBox(sMsg, MsgBoxStyle.OkOnly, "Thong Bao")
+                dtInfo.RejectChanges()
                 Exit Sub
             Else
                 drInfo = dtInfo.NewRow

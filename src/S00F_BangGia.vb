@@ -611,9 +611,9 @@ Public Class S00F_BangGia
     Private Sub btnDieuChinh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDieuChinh.Click
         Try
             Dim i, j, K, L As Integer
-            ' Does nothing when no table is selected or the value text is exactly "0".
+            ' Does nothing when no table is selected or the value is 0 or empty.
             If cboBangGia.aaValueCode = "" Then Exit Sub
-            If txtGiaTri.aaText = "0" Then Exit Sub
+            If Not IsNumeric(txtGiaTri.aaText) OrElse CDbl(txtGiaTri.aaText) = 0 Then Exit Sub
 
             Me.Cursor = Cursors.WaitCursor
 

@@ -176,11 +176,10 @@ Public Class S00F_BoPhan
                                         ByVal e As System.Windows.Forms.FormClosingEventArgs) _
                                         Handles Me.FormClosing
         ' dtInfo is Nothing when loading failed and Load closed the form, so there is nothing to
-        ' compare. Deleted rows stay in Rows until changes are accepted, so the table is untouched
-        ' only when every row is still Unchanged.
+        ' compare. The table is untouched when no row was added, changed or deleted.
         If dtInfo Is Nothing Then Return
         'Neu bang du lieu cu tren luoi khong thay doi thi thoat luon
-        If (dtInfo.GetChanges(DataRowState.Unchanged) Is Nothing) OrElse (dtInfo.GetChanges(DataRowState.Unchanged).Rows.Count <> dtInfo.Rows.Count) Then
+        If dtInfo.GetChanges() IsNot Nothing Then
             If MessageBox.Show(IIf(lg.ToLower = "v", MsgCloseV, MsgCloseE), _
                                IIf(lg.ToLower = "v", MsgTitleV, MsgTitleE), _
                                MessageBoxButtons.YesNo, _

@@ -152,9 +152,8 @@ Public Class S00F_ChiPhi
 
     Private Sub S00F_ChiPhi_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If dtInfo Is Nothing Then Exit Sub
-        ' Prompts when any row is not Unchanged (added, modified or deleted). An empty table also
-        ' prompts, because GetChanges then returns Nothing.
-        If dtInfo.GetChanges(DataRowState.Unchanged) Is Nothing OrElse dtInfo.GetChanges(DataRowState.Unchanged).Rows.Count <> dtInfo.Rows.Count Then
+        ' Prompts when any row is not Unchanged (added, modified or deleted).
+        If dtInfo.GetChanges() IsNot Nothing Then
             If MessageBox.Show(IIf(lg.ToLower = "v", MsgCloseV, MsgCloseE), IIf(lg.ToLower = "v", MsgTitleV, MsgTitleE), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                 e.Cancel = True
             End If

@@ -182,6 +182,12 @@ Public Class S00F_DKCongNoCT
                 txtMaCT.Enabled = True
                 sdCT = False
             End If
+            ' An edit under way goes on in the reloaded table with its own code (a delete reloads it);
+            ' when its row is gone, as after another debt type, the next save adds a new one.
+            If mode = Status_Form.Modify_Mode Then
+                Dim found() As DataRow = dtInfo.Select("ID=" & drInfo.Item("ID"))
+                If found.Length > 0 Then drInfo = found(0) : txtMaCT.aaText = drInfo.Item("MaCT") Else mode = Status_Form.New_Mode
+            End If
         Catch ex As Exception
             ' Rethrown so the caller shows the message.
             Throw ex
@@ -226,6 +232,8 @@ Public Class S00F_DKCongNoCT
             o.CommitTransaction()
         Catch ex As Exception
             o.RollBackTransaction()
+            ' The rows that failed are dropped, so a later save does not send them again.
+            dtInfo.RejectChanges()
             Throw ex
         End Try
     End Sub
@@ -240,6 +248,8 @@ Public Class S00F_DKCongNoCT
             txtMota.aaText = ""
             cboMaKH.aaValueCode = ""
             dtpNgayNhap.aaValue = Date.Now
+            ' The next entry is a new row, so the edited row's ID must not exclude it from the check.
+            txtID.aaText = 0
         Catch ex As Exception
         End Try
     End Sub
@@ -281,15 +291,15 @@ Public Class S00F_DKCongNoCT
             mes &= "Chưa chọn khách hàng" & vbNewLine
             If focusField = 0 Then focusField = 3
         End If
-        ' Only the literal text "0" is rejected here.
-        If txtSoTien.aaText = "0" Then
+        ' Zero, a negative or an empty amount is rejected.
+        If Not IsNumeric(txtSoTien.aaText) OrElse CDbl(txtSoTien.aaText) <= 0 Then
             mes &= "Số tiền phải lớn hơn 0." & vbNewLine
             If focusField = 0 Then focusField = 4
         End If
         ' A duplicate means the same document code, customer and year. The row whose ID is in the
         ' hidden txtID box is left out, so an edited row does not match itself.
-        If dtInfo.Select("MaCT='" & txtMaCT.aaText & "' and MaKH='" & cboMaKH.aaValueCode & _
-                         "' and ID<>'" & txtID.aaText & "' and Nam=" & txtNam.aaText).Length > 0 Then
+        If dtInfo.Select("MaCT='" & Replace(txtMaCT.aaText, "'", "''") & "' and MaKH='" & cboMaKH.aaValueCode & _
+                         "' and ID<>'" & txtID.aaText & "' and Nam=" & Val(txtNam.aaText)).Length > 0 Then
             mes &= "Đã tồn tại chứng từ này trên lưới." & vbNewLine
             focusField = 1
         End If
@@ -326,8 +336,9 @@ Public Class S00F_DKCongNoCT
     End Sub
 
     Private Sub txtMota_aaKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMota.aaKeyDown
-        ' Enter in the note field saves the line and returns to the code field for the next entry.
-        If e.KeyCode = Keys.Enter Then
+        ' Enter in the note field saves the line, as F3 does while the add button is allowed, and
+        ' returns to the code field for the next entry.
+        If e.KeyCode = Keys.Enter And btnAdd.Enabled And btnAdd.Visible Then
             btnAdd_Click(Nothing, Nothing)
             txtMaCT.Focus()
         End If
@@ -339,18 +350,18 @@ Public Class S00F_DKCongNoCT
     Private Sub txtDKL_MaCT_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDKL_MaCT.Validated, txtDKL_MaKH.Validated, txtDKL_TenKH.Validated, txtDKL_Nam.Validated
         Try
             g.Redraw = False
-            ' A year of 0 means no year filter. A non-numeric year throws, and the previous filter
-            ' stays in place.
-            If CDbl(txtDKL_Nam.aaText) = 0 Then
-                dtInfo.DefaultView.RowFilter = "MaCT like '%" & txtDKL_MaCT.aaText & "%' and MaKH like '%" & txtDKL_MaKH.aaText & "%' and TenKH like '%" & txtDKL_TenKH.aaText & "%'"
+            ' A year of 0, an empty box or text that is no number means no year filter. Quotes are
+            ' doubled so that they stay part of the text looked for.
+            If Val(txtDKL_Nam.aaText) = 0 Then
+                dtInfo.DefaultView.RowFilter = "MaCT like '%" & Replace(txtDKL_MaCT.aaText, "'", "''") & "%' and MaKH like '%" & Replace(txtDKL_MaKH.aaText, "'", "''") & "%' and TenKH like '%" & Replace(txtDKL_TenKH.aaText, "'", "''") & "%'"
             Else
-                dtInfo.DefaultView.RowFilter = "MaCT like '%" & txtDKL_MaCT.aaText & "%' and MaKH like '%" & txtDKL_MaKH.aaText & "%' and TenKH like '%" & txtDKL_TenKH.aaText & "%' and Nam = " & CDec(txtDKL_Nam.aaText)
+                dtInfo.DefaultView.RowFilter = "MaCT like '%" & Replace(txtDKL_MaCT.aaText, "'", "''") & "%' and MaKH like '%" & Replace(txtDKL_MaKH.aaText, "'", "''") & "%' and TenKH like '%" & Replace(txtDKL_TenKH.aaText, "'", "''") & "%' and Nam = " & Val(txtDKL_Nam.aaText)
             End If
             g.DataSource = dtInfo
             FormatGrid()
             g.Redraw = True
         Catch ex As Exception
-
+            g.Redraw = True
         End Try
     End Sub
 

@@ -40,7 +40,8 @@ Public Class S00F_DKL_HangHoa
     Public Sub New()
         MyBase.New()
         InitializeComponent()
-        find = 0
+        ' Until Nhận sets 0, any close (Bỏ qua, the title bar, a failed load) reports 1, a cancel.
+        find = 1
         sec = New sg_Sercurity.sg_Sercurity
         lg = "v"
         o = New sys_ConData.sys_ConData
@@ -49,7 +50,7 @@ Public Class S00F_DKL_HangHoa
     Public Sub New(ByVal objData As sys_ConData.sys_ConData, ByVal objSec As sg_Sercurity.sg_Sercurity, ByVal strLang As String)
         MyBase.New()
         InitializeComponent()
-        find = 0
+        find = 1
         sec = objSec
         lg = strLang
         o = objData
@@ -106,6 +107,8 @@ Public Class S00F_DKL_HangHoa
             LoadData()
             sec.aaSet_Control(Me, lg)
         Catch ex As Exception
+            ' The close that follows reports a cancel unless the caller gave another value.
+            MsgBox("Lỗi: " & vbCrLf & ex.Message, MsgBoxStyle.OkOnly, "Thong Bao")
             Me.Close()
         End Try
     End Sub

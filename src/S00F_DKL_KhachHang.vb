@@ -39,7 +39,8 @@ Public Class S00F_DKL_KhachHang
 
     Public Sub New()
         InitializeComponent()
-        find = 0
+        ' Until Nhận sets 0, any close (Bỏ qua, the title bar, a failed load) reports 1, a cancel.
+        find = 1
         sec = New sg_Sercurity.sg_Sercurity
         lg = "v"
         o = New sys_ConData.sys_ConData
@@ -48,7 +49,7 @@ Public Class S00F_DKL_KhachHang
     Dim strUser As String = ""
     Public Sub New(ByVal objData As sys_ConData.sys_ConData, ByVal objSec As sg_Sercurity.sg_Sercurity, ByVal strLang As String, ByVal LoaiDoiTac As String)
         InitializeComponent()
-        find = 0
+        find = 1
         sec = objSec
         lg = strLang
         o = objData
@@ -69,7 +70,9 @@ Public Class S00F_DKL_KhachHang
             LoadData()
             sec.aaSet_Control(Me, lg)
         Catch ex As Exception
-            ' Closing here still raises aaEventFinding with the current find value.
+            ' Closing here still raises aaEventFinding with the current find value, a cancel unless
+            ' the caller gave another.
+            MsgBox("Lỗi: " & vbCrLf & ex.Message, MsgBoxStyle.OkOnly, "Thong Bao")
             Me.Close()
         End Try
     End Sub

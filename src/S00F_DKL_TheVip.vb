@@ -31,7 +31,8 @@ Public Class S00F_DKL_TheVip
         MyBase.new()
         'This call is required by the Windows Form Designer.
         InitializeComponent()
-        find = 0
+        ' Until Nhận sets 0, any close (Bỏ qua, the title bar, a failed load) reports 1, a cancel.
+        find = 1
         sec = New sg_Sercurity.sg_Sercurity
         lg = "v"
         o = New sys_ConData.sys_ConData
@@ -40,7 +41,7 @@ Public Class S00F_DKL_TheVip
         MyBase.new()
         'This call is required by the Windows Form Designer.
         InitializeComponent()
-        find = 0
+        find = 1
         sec = objSec
         lg = strLang
         o = objData
@@ -60,7 +61,8 @@ Public Class S00F_DKL_TheVip
             sec.aaSet_Control(Me, lg)
         Catch ex As Exception
             ' Closing here still raises aaEventFinding through FormClosing, with find as it
-            ' stands.
+            ' stands: a cancel unless the caller gave another value.
+            MsgBox("Lỗi: " & vbCrLf & ex.Message, MsgBoxStyle.OkOnly, "Thong Bao")
             Me.Close()
         End Try
     End Sub

@@ -161,6 +161,12 @@ Public Class S00F_DKTien
             o.Add_NewCommand("S00S_GetData_DKTien", sys_ConData.sys_ConData.cmdType.StoredProcedure)
             o.Add_MyParametersCommand("@lang", SqlDbType.NVarChar, lg)
             dtInfo = o.ExecCommand_ReturnTable(o.Get_NewCommand)
+            ' An edit under way goes on in the reloaded table (a delete reloads it); when its row is
+            ' gone, the next save adds a new one.
+            If mode = sys_InheritsForm.CStatus_Form.Status_Form.Modify_Mode Then
+                Dim found() As DataRow = dtInfo.Select("ID=" & drInfo.Item("ID"))
+                If found.Length > 0 Then drInfo = found(0) Else mode = sys_InheritsForm.CStatus_Form.Status_Form.New_Mode
+            End If
             ' Redraw is turned off so the grid does not repaint while it is rebound and formatted.
             g.Redraw = False
             g.DataSource = dtInfo
@@ -199,13 +205,15 @@ Public Class S00F_DKTien
     Private Sub SaveData()
         Try
             ' All inserts, updates and deletes in dtInfo go in one transaction. On failure it
-            ' rolls back and rethrows, so the caller shows the error.
+            ' rolls back, drops the rows that failed so a later save does not send them again, and
+            ' rethrows, so the caller shows the error.
             o.BeginTransaction()
             o.Add_NewCommand("SELECT * FROM S00T_DKTien", sys_ConData.sys_ConData.cmdType.Text)
             o.UpdateTable(o.Get_NewCommand, dtInfo)
             o.CommitTransaction()
         Catch ex As Exception
             o.RollBackTransaction()
+            dtInfo.RejectChanges()
             Throw ex
         End Try
     End Sub
@@ -217,6 +225,8 @@ Public Class S00F_DKTien
         Try
             Me.txtGiaTri.aaText = 0
             Me.dtpNgayNhap.aaValue = Date.Now
+            ' The next entry is a new row, so the edited row's ID must not exclude it from the check.
+            Me.txtID.aaText = 0
         Catch ex As Exception
         End Try
     End Sub
@@ -245,14 +255,14 @@ Public Class S00F_DKTien
             If pos = 0 Then pos = 1
         End If
 
-        ' This is a text comparison, so only the exact text "0" is rejected here.
-        If txtGiaTri.aaText = "0" Then
+        ' Zero, a negative or an empty amount is rejected.
+        If Not IsNumeric(txtGiaTri.aaText) OrElse CDbl(txtGiaTri.aaText) <= 0 Then
             Mes &= "Số tiền phải lớn hơn 0." & vbCrLf
             If pos = 0 Then pos = 2
         End If
         ' A duplicate is the same method and year under a different ID. Select searches the whole
         ' table, not the filtered view.
-        Dim rows() As DataRow = dtInfo.Select("MaHTTToan='" & cboMaHTTToan.aaValueCode & "' and ID<>'" & txtID.aaText & "' and Nam=" & txtNam.aaText)
+        Dim rows() As DataRow = dtInfo.Select("MaHTTToan='" & cboMaHTTToan.aaValueCode & "' and ID<>'" & txtID.aaText & "' and Nam=" & Val(txtNam.aaText))
 
         If rows.Length > 0 Then
             Mes &= "Đã tồn tại hình thức này trên lưới." & vbCrLf
@@ -270,7 +280,8 @@ Public Class S00F_DKTien
     End Function
 
     Private Sub txtMota_aaKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMota.aaKeyDown
-        If e.KeyCode = Keys.Enter Then
+        ' Enter in the note field saves, as F3 does while the add button is allowed.
+        If e.KeyCode = Keys.Enter And btnAdd.Enabled And btnAdd.Visible Then
             btnAdd_Click(Nothing, Nothing)
         End If
     End Sub

@@ -162,6 +162,12 @@ Public Class S00F_DKTonKho
             o.Add_MyParametersCommand("@lang", SqlDbType.NVarChar, lg)
 
             dtInfo = o.ExecCommand_ReturnTable(o.Get_NewCommand)
+            ' An edit under way goes on in the reloaded table (a delete reloads it); when its row is
+            ' gone, the next save adds a new one.
+            If mode = Status_Form.Modify_Mode Then
+                Dim found() As DataRow = dtInfo.Select("ID=" & drInfo("ID"))
+                If found.Length > 0 Then drInfo = found(0) Else mode = Status_Form.New_Mode
+            End If
             ' Redraw stays off while rebinding and reformatting so the grid paints once.
             g.Redraw = False
             g.DataSource = dtInfo
@@ -208,6 +214,8 @@ Public Class S00F_DKTonKho
             o.CommitTransaction()
         Catch ex As Exception
             o.RollBackTransaction()
+            ' The rows that failed are dropped, so a later save does not send them again.
+            dtInfo.RejectChanges()
             Throw (ex)
         End Try
     End Sub
@@ -221,6 +229,8 @@ Public Class S00F_DKTonKho
             txtSoLuong.aaText = 0
             txtThanhTien.aaText = 0
             dtpNgayNhap.aaValue = Date.Now
+            ' The next entry is a new row, so the edited row's ID must not exclude it from the check.
+            txtID.aaText = 0
         Catch ex As Exception
         End Try
     End Sub
@@ -249,14 +259,14 @@ Public Class S00F_DKTonKho
             getStrError = getStrError & "Chưa chọn kho hàng." & vbCrLf
             If getIndex = 0 Then getIndex = 2
         End If
-        ' Only the exact text "0" is rejected here.
-        If txtSoLuong.aaText = "0" Then
+        ' Zero, a negative or an empty quantity is rejected.
+        If Not IsNumeric(txtSoLuong.aaText) OrElse CDbl(txtSoLuong.aaText) <= 0 Then
             getStrError = getStrError & "Số lượng phải lớn hơn 0." & vbCrLf
             If getIndex = 0 Then getIndex = 3
         End If
         ' Item, warehouse and year must be unique. The row whose ID is in txtID is excluded, so an
         ' edited row does not clash with itself.
-        If dtInfo.Select("MaHang='" & cboMaHang.aaValueCode & "' and MaKho='" & cboMaKho.aaValueCode & "' and ID<>'" & txtID.aaText & "' and Nam=" & txtNam.aaText).Length > 0 Then
+        If dtInfo.Select("MaHang='" & cboMaHang.aaValueCode & "' and MaKho='" & cboMaKho.aaValueCode & "' and ID<>'" & txtID.aaText & "' and Nam=" & Val(txtNam.aaText)).Length > 0 Then
             getStrError = getStrError & "Đã tồn tại hàng hoá và kho hàng này trên lưới." & vbCrLf
             ' A duplicate always sends focus to the item combo, overriding earlier fields.
             getIndex = 1
@@ -275,8 +285,9 @@ Public Class S00F_DKTonKho
     End Function
 
     Private Sub txtMota_aaKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMota.aaKeyDown
-        ' Enter in the note field, the last input, saves the entry.
-        If e.KeyCode = Keys.Enter Then
+        ' Enter in the note field, the last input, saves the entry, as F3 does while the add
+        ' button is allowed.
+        If e.KeyCode = Keys.Enter And btnAdd.Enabled And btnAdd.Visible Then
             btnAdd_Click(Nothing, Nothing)
         End If
     End Sub
@@ -303,17 +314,18 @@ Public Class S00F_DKTonKho
         txtDKL_TenHang.Validated, txtDKL_MaHang.Validated, txtDKL_Nam.Validated
         Try
             g.Redraw = False
-            ' Year 0 means no year filter. Non-numeric text throws here, the error is swallowed,
-            ' and the filter stays as it was.
-            If CDbl(txtDKL_Nam.aaText) = 0 Then
-                dtInfo.DefaultView.RowFilter = "MaHang like '%" & txtDKL_MaHang.aaText & "%' and TenHang like '%" & txtDKL_TenHang.aaText & "%'"
+            ' Year 0, an empty box or text that is no number means no year filter. Quotes are
+            ' doubled so that they stay part of the text looked for.
+            If Val(txtDKL_Nam.aaText) = 0 Then
+                dtInfo.DefaultView.RowFilter = "MaHang like '%" & Replace(txtDKL_MaHang.aaText, "'", "''") & "%' and TenHang like '%" & Replace(txtDKL_TenHang.aaText, "'", "''") & "%'"
             Else
-                dtInfo.DefaultView.RowFilter = "MaHang like '%" & txtDKL_MaHang.aaText & "%' and TenHang like '%" & txtDKL_TenHang.aaText & "%' and Nam = " & CDec(txtDKL_Nam.aaText)
+                dtInfo.DefaultView.RowFilter = "MaHang like '%" & Replace(txtDKL_MaHang.aaText, "'", "''") & "%' and TenHang like '%" & Replace(txtDKL_TenHang.aaText, "'", "''") & "%' and Nam = " & Val(txtDKL_Nam.aaText)
             End If
             g.DataSource = dtInfo
             FormatGrid()
             g.Redraw = True
         Catch ex As Exception
+            g.Redraw = True
         End Try
     End Sub
 

@@ -176,10 +176,9 @@ Public Class S00F_DMKho
 
     Private Sub S00F_DMKho_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
-            ' Prompts when any row is not Unchanged. GetChanges returns Nothing when no row is
-            ' Unchanged, so an empty table also prompts. If dtInfo is Nothing, the exception is
+            ' Prompts when any row is not Unchanged. If dtInfo is Nothing, the exception is
             ' swallowed and the form closes without asking.
-            If dtInfo.GetChanges(DataRowState.Unchanged) Is Nothing OrElse dtInfo.GetChanges(DataRowState.Unchanged).Rows.Count <> dtInfo.Rows.Count Then
+            If dtInfo.GetChanges() IsNot Nothing Then
                 If MessageBox.Show(IIf(Me.lg.ToLower = "v", S00M_DanhMuc.MsgCloseV, S00M_DanhMuc.MsgCloseE), IIf(Me.lg.ToLower = "v", S00M_DanhMuc.MsgTitleV, S00M_DanhMuc.MsgTitleE), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
                     e.Cancel = True
                 End If

@@ -127,8 +127,8 @@ Public Class S00F_GoiMonNhanh
     End Sub
 
     Private Sub g_StartEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles g.StartEdit
-        ' This runs on every edit start in any column, not only on new rows.
-        g.Item(e.Row, "SoLuong") = 1
+        ' A row with no quantity yet, a new one, starts with 1; a quantity entered stays.
+        If IsDBNull(g.Item(e.Row, "SoLuong")) Then g.Item(e.Row, "SoLuong") = 1
     End Sub
 
     Private Sub btnF5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnF5.Click

@@ -120,9 +120,8 @@ Public Class S00F_HinhThucTT
 
     Private Sub S00F_HinhThucTT_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If dtInfo Is Nothing Then Exit Sub
-        ' Rows still Unchanged are compared with all rows, so added, edited or deleted rows
-        ' trigger the prompt. An empty table also gives Nothing here, so it prompts too.
-        If dtInfo.GetChanges(DataRowState.Unchanged) Is Nothing OrElse dtInfo.GetChanges(DataRowState.Unchanged).Rows.Count <> dtInfo.Rows.Count Then
+        ' Added, edited or deleted rows trigger the prompt.
+        If dtInfo.GetChanges() IsNot Nothing Then
             If MessageBox.Show(IIf(lg.ToLower = "v", MsgCloseV, MsgCloseE), IIf(lg.ToLower = "v", MsgTitleV, MsgTitleE), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                 e.Cancel = True
             End If

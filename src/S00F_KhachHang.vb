@@ -178,6 +178,8 @@ Public Class S00F_KhachHang
             Dim dtcombo As DataTable
             Dim r, d As DataRow
             Dim clsDanhMuc As New S00C_DanhMuc(o, lg)
+            ' The refresh link keeps the group and department already chosen.
+            Dim sNhomKH As String = cboNhomKH.aaValueCode, sMaBoPhan As String = cboMaBoPhan.aaValueCode
             dtcombo = CType(clsDanhMuc.GetCodeName_NhomKH(), DataTable)
             ' A blank first row lets the user leave group or department empty; index 0 selects it.
             r = dtcombo.NewRow
@@ -197,6 +199,7 @@ Public Class S00F_KhachHang
             If dtcombo.Rows.Count > 0 Then
                 Me.cboMaBoPhan.aaSelectIndex = 0
             End If
+            If Type <> 0 Then cboNhomKH.aaValueCode = sNhomKH : cboMaBoPhan.aaValueCode = sMaBoPhan
 
             ' Type 0 is the first load and stamps the creation date. The refresh link passes 1 so
             ' the date already shown is kept.

@@ -172,10 +172,10 @@ Public Class S00F_KhuVuc
 #End Region
 
     Private Sub S00F_KhuVuc_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' An unchanged table has as many Unchanged rows as total rows. Nothing, or a lower count,
-        ' means some row was added, edited or deleted, so closing asks first. An empty table also
-        ' returns Nothing and asks.
-        If dtInfo.GetChanges(DataRowState.Unchanged) Is Nothing OrElse dtInfo.GetChanges(DataRowState.Unchanged).Rows.Count <> dtInfo.Rows.Count Then
+        ' dtInfo is Nothing when loading failed and Load closed the form. Otherwise a row that was
+        ' added, edited or deleted makes closing ask first.
+        If dtInfo Is Nothing Then Exit Sub
+        If dtInfo.GetChanges() IsNot Nothing Then
             If MessageBox.Show(IIf(lg.ToLower = "v", MsgCloseV, MsgCloseE), IIf(lg.ToLower = "v", MsgTitleV, MsgTitleE), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                 e.Cancel = True
             End If
@@ -185,9 +185,9 @@ Public Class S00F_KhuVuc
     Private Sub g_AfterAddRow(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles g.AfterAddRow
         Try
             If e.Row > 1 Then
-                ' New rows continue the order from the row above: a previous STTu of 7 gives 8.
-                ' Row 1 is the first data row and gets 1.
-                g(e.Row, "STTu") = g(e.Row - 1, "STTu") + 1
+                ' New rows continue the order from the row above: a previous STTu of 7 gives 8,
+                ' an empty one 1. Row 1 is the first data row and gets 1.
+                g(e.Row, "STTu") = Val(g(e.Row - 1, "STTu").ToString) + 1
             Else
                 g(e.Row, "STTu") = 1
             End If

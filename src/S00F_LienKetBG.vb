@@ -72,7 +72,7 @@ Public Class S00F_LienKetBG
     Private Sub GetData()
         Try
             o.Add_NewCommand("S00S_GetItemDataLienKet", sys_ConData.sys_ConData.cmdType.StoredProcedure)
-            o.Add_MyParametersCommand("@lang", SqlDbType.NVarChar, "v")
+            o.Add_MyParametersCommand("@lang", SqlDbType.NVarChar, lg)
             dtInfo = o.ExecCommand_ReturnTable(o.Get_NewCommand)
         Catch ex As Exception
             MsgBox("Không lấy được dữ liệu." + Chr(13) + Chr(10) + ex.Message, MsgBoxStyle.OkOnly, "Thông Báo")
@@ -147,9 +147,10 @@ Public Class S00F_LienKetBG
         End Try
     End Sub
     Private Sub S00F_LienKetBG_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Prompts when any row is added, modified or deleted. GetChanges returns Nothing when no
-        ' row is unchanged, so an empty table also prompts.
-        If dtInfo.GetChanges(DataRowState.Unchanged) Is Nothing OrElse dtInfo.GetChanges(DataRowState.Unchanged).Rows.Count <> dtInfo.Rows.Count Then
+        ' Prompts when any row is added, modified or deleted. dtInfo is Nothing when loading failed
+        ' and Load closed the form.
+        If dtInfo Is Nothing Then Exit Sub
+        If dtInfo.GetChanges() IsNot Nothing Then
             If MessageBox.Show(IIf(lg.ToLower = "v", S00M_DanhMuc.MsgCloseV, S00M_DanhMuc.MsgCloseE), IIf(lg.ToLower = "v", S00M_DanhMuc.MsgTitleV, S00M_DanhMuc.MsgTitleE), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                 e.Cancel = True
             End If

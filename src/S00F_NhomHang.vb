@@ -180,13 +180,13 @@ Partial Public Class S00F_NhomHang
 #End Region
 #Region " Grid"
     ''' <summary>
-    ''' GetChanges(Unchanged) gives Nothing when no row is unchanged. Any other count than the full
-    ''' row count means a row was added, edited or deleted. For example, one edit among 10 rows
-    ''' leaves 9, so the prompt shows. An empty table also gives Nothing and prompts.
+    ''' A row that was added, edited or deleted makes the prompt show. dtInfo is Nothing when loading
+    ''' failed and Load closed the form.
     ''' </summary>
     Private Sub S00F_NhomHang_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'Xu ly form closing
-        If (dtInfo.GetChanges(DataRowState.Unchanged) Is Nothing) OrElse (dtInfo.GetChanges(DataRowState.Unchanged).Rows.Count <> dtInfo.Rows.Count) Then
+        If dtInfo Is Nothing Then Exit Sub
+        If dtInfo.GetChanges() IsNot Nothing Then
             ' An lg of "v" picks the Vietnamese texts and anything else the English ones.
             ' Answering No keeps the form open.
             If MessageBox.Show(IIf(lg.ToLower = "v", S00M_DanhMuc.MsgCloseV, S00M_DanhMuc.MsgCloseE), IIf(lg.ToLower = "v", S00M_DanhMuc.MsgTitleV, S00M_DanhMuc.MsgTitleE), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
@@ -197,9 +197,9 @@ Partial Public Class S00F_NhomHang
     Private Sub g_AfterAddRow(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles g.AfterAddRow
         Try
             If e.Row > 1 Then
-                ' STTu continues from the row above, so 7 above gives 8. Row 1 is the first data
-                ' row and gets 1. Errors, such as an empty STTu above, are ignored.
-                g.Item(e.Row, "STTu") = g.Item(e.Row - 1, "STTu") + 1
+                ' STTu continues from the row above, so 7 above gives 8 and an empty one 1. Row 1
+                ' is the first data row and gets 1.
+                g.Item(e.Row, "STTu") = Val(g.Item(e.Row - 1, "STTu").ToString) + 1
             Else : g.Item(e.Row, "STTu") = 1
             End If
         Catch ex As Exception

@@ -151,9 +151,10 @@ Public Class S00F_NhomHangCha
 #End Region
 
     Private Sub S00F_NhomHangCha_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Asks before closing unless every row is still Unchanged. GetChanges returns Nothing when
-        ' no row matches, so that case asks too, and deleted rows keep the counts apart.
-        If dtInfo.GetChanges(DataRowState.Unchanged) Is Nothing OrElse dtInfo.GetChanges(DataRowState.Unchanged).Rows.Count <> dtInfo.Rows.Count Then
+        ' Asks before closing when a row was added, changed or deleted. dtInfo is Nothing when
+        ' loading failed and Load closed the form.
+        If dtInfo Is Nothing Then Exit Sub
+        If dtInfo.GetChanges() IsNot Nothing Then
             If MessageBox.Show(IIf(lg.ToLower() = "v", S00M_DanhMuc.MsgCloseV, S00M_DanhMuc.MsgCloseE), IIf(lg.ToLower() = "v", S00M_DanhMuc.MsgTitleV, S00M_DanhMuc.MsgTitleE), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                 e.Cancel = True
             End If
@@ -163,9 +164,9 @@ Public Class S00F_NhomHangCha
     Private Sub g_AfterAddRow(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles g.AfterAddRow
         Try
             If g.Row > 1 Then
-                ' A new row takes the row above's STTu plus one, so after 7 it gets 8. Row 1 is
-                ' the first data row and gets 1. Errors here are ignored.
-                g.Item(g.Row, "STTu") = g.Item(g.Row - 1, "STTu") + 1
+                ' A new row takes the row above's STTu plus one, so after 7 it gets 8 and after an
+                ' empty one 1. Row 1 is the first data row and gets 1.
+                g.Item(g.Row, "STTu") = Val(g.Item(g.Row - 1, "STTu").ToString) + 1
             Else
                 g.Item(g.Row, "STTu") = 1
             End If

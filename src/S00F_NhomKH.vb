@@ -154,10 +154,8 @@ Public Class S00F_NhomKH
 
     Private Sub S00F_NhomKH_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If dtInfo Is Nothing Then Return
-        ' GetChanges returns Nothing when no row is Unchanged, and also when the table is empty.
-        ' Deleted rows stay in Rows until changes are accepted, so any add, edit or delete makes
-        ' the two counts differ and the close prompt appears.
-        If dtInfo.GetChanges(DataRowState.Unchanged) Is Nothing OrElse dtInfo.GetChanges(DataRowState.Unchanged).Rows.Count <> dtInfo.Rows.Count Then
+        ' Any add, edit or delete makes the close prompt appear.
+        If dtInfo.GetChanges() IsNot Nothing Then
             If MessageBox.Show(IIf(lg.ToLower = "v", S00M_DanhMuc.MsgCloseV, S00M_DanhMuc.MsgCloseE), IIf(lg.ToLower = "v", S00M_DanhMuc.MsgTitleV, S00M_DanhMuc.MsgTitleE), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                 e.Cancel = True
             End If

@@ -162,10 +162,10 @@ Public Class S00F_ThoiDiem
     End Sub
 
     Private Sub S00F_ThoiDiem_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' GetChanges(Unchanged) returns only the untouched rows. Deleted rows still count in Rows,
-        ' so any edit, addition or deletion makes the counts differ. An empty table returns
-        ' Nothing, so the question is asked then as well.
-        If dtInfo.GetChanges(DataRowState.Unchanged) Is Nothing OrElse dtInfo.GetChanges(DataRowState.Unchanged).Rows.Count <> dtInfo.Rows.Count Then
+        ' Any edit, addition or deletion asks first. dtInfo is Nothing when loading failed and Load
+        ' closed the form.
+        If dtInfo Is Nothing Then Exit Sub
+        If dtInfo.GetChanges() IsNot Nothing Then
             If MessageBox.Show(CStr(IIf(lg.ToLower = "v", S00M_DanhMuc.MsgCloseV, S00M_DanhMuc.MsgCloseE)), CStr(IIf(lg.ToLower = "v", S00M_DanhMuc.MsgTitleV, S00M_DanhMuc.MsgTitleE)), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then e.Cancel = True
         End If
     End Sub

@@ -165,9 +165,8 @@ Public Class S00F_ThueSuat
 #End Region
 
     Private Sub S00F_ThueSuat_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Prompts when any row is added, modified or deleted. GetChanges(Unchanged) returns
-        ' Nothing when no row is unchanged, and deleted rows still count in Rows.Count.
-        If dtInfo IsNot Nothing AndAlso (dtInfo.GetChanges(DataRowState.Unchanged) Is Nothing OrElse dtInfo.GetChanges(DataRowState.Unchanged).Rows.Count <> dtInfo.Rows.Count) Then
+        ' Prompts when any row is added, modified or deleted.
+        If dtInfo IsNot Nothing AndAlso dtInfo.GetChanges() IsNot Nothing Then
             If MessageBox.Show(IIf(lg.ToLower = "v", S00M_DanhMuc.MsgCloseV, S00M_DanhMuc.MsgCloseE), _
                                IIf(lg.ToLower = "v", S00M_DanhMuc.MsgTitleV, S00M_DanhMuc.MsgTitleE), _
                                MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then

@@ -157,11 +157,8 @@ Public Class S00F_TyGia
     End Sub
     Private Sub S00F_TyGia_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
-            ' Any added, changed or deleted row makes the unchanged count smaller than the row
-            ' total, and Nothing means no row is unchanged. Either way the user must confirm, and
-            ' No cancels the close.
-            If dtInfo.GetChanges(DataRowState.Unchanged) Is Nothing OrElse _
-               dtInfo.GetChanges(DataRowState.Unchanged).Rows.Count <> dtInfo.Rows.Count Then
+            ' Any added, changed or deleted row makes the user confirm, and No cancels the close.
+            If dtInfo.GetChanges() IsNot Nothing Then
                 If MessageBox.Show(IIf(lg.ToLower = "v", S00M_DanhMuc.MsgCloseV, S00M_DanhMuc.MsgCloseE), _
                     IIf(lg.ToLower = "v", S00M_DanhMuc.MsgTitleV, S00M_DanhMuc.MsgTitleE), _
                     System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then

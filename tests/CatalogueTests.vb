@@ -165,6 +165,26 @@ Public Class CatalogueTests
         Next
     End Sub
 
+    ' A screen whose data can't be read says so once and closes; the partner list's filter does the same and the
+    ' list, which then runs no search, closes too.
+    <Fact>
+    Public Sub DataThatCantBeReadClosesTheScreen()
+        Dim noData = "Không lấy được dữ liệu." & vbCrLf
+        For Each s In {({"Button18", "S00T_KhuVuc", noData}), ({"Button22", "S00T_LienKetBG", noData}), ({"Button3", "S00T_NhomHang", noData}),
+                       ({"Button23", "S00T_NhomHangCha", noData}), ({"Button21", "S00T_ThoiDiem", noData}), ({"Button19", "S00T_Ban", noData}),
+                       ({"Button7", "S00T_NhomKH", "Lỗi: " & vbCrLf})}
+            Messages.Clear()
+            Sql("rename table " & s(1) & " to " & s(1) & "_off")
+            Try
+                OpenFromMenu(s(0))
+            Finally
+                Sql("rename table " & s(1) & "_off to " & s(1))
+            End Try
+            Assert.StartsWith(s(2), Messages.Single())
+            Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(x) x.Visible AndAlso Not TypeOf x Is S00F_Danhmuc)
+        Next
+    End Sub
+
     ' F5 answered No keeps the row, on the grid and through the next save.
     <Fact>
     Public Sub DeleteAnsweredNo_KeepsRow()

@@ -137,6 +137,9 @@ Public Class GoodsTests
                     g.Editor.Text = "GTQ_MO"
                     Raise(g.Editor, "KeyDown", New KeyEventArgs(Keys.Enter))
                     picked = {g(r, "MaMon"), g(r, "TenMon"), g(r, "SoLuong"), g.Col = g.Cols("SoLuong").Index}
+                    ' A quantity entered stays when the row is edited again.
+                    g(r, "SoLuong") = 3
+                    g.StartEditing(r, g.Cols("MaMon").Index)
 
                     OnDialog(Of sys_Utility.FormSearch)(Sub(s) Press(s, Keys.Escape))
                     g.StartEditing(r + 1, g.Cols("MaMon").Index)
@@ -160,7 +163,7 @@ Public Class GoodsTests
         Dim saved = Sql("select MaMon, SoLuong from S00T_HangHoa_GoiMonNhanh where MaHang = @p0", "GTQ_TP")
         Assert.Equal(1, saved.Rows.Count)
         Assert.Equal("GTQ_MON2", saved.Rows(0)("MaMon"))
-        Assert.Equal(1D, CDec(saved.Rows(0)("SoLuong")))
+        Assert.Equal(3D, CDec(saved.Rows(0)("SoLuong")))
     End Sub
 
     Private Sub Search(code As String, Optional rawMaterials As Boolean = True)
@@ -217,7 +220,8 @@ Public Class GoodsTests
         Assert.Empty(Messages)
     End Sub
 
-    ' A cancelled filter closes the list; an export of an empty list writes nothing.
+    ' A cancelled filter closes the list; an export of an empty list writes nothing, and one whose company
+    ' details can't be read says why, also before any export was made.
     <Fact>
     Public Sub GoodsListCancelAndEmptyExport()
         OnDialog(Of S00F_DKL_HangHoa)(Sub(d) Ctl(Of Button)(d, "btnBoQua").PerformClick())
@@ -231,5 +235,13 @@ Public Class GoodsTests
         Press(f, Keys.F8)
         Assert.Equal(before, ReadExport())
         Assert.Empty(Messages)
+        GetType(S00F_Danhmuc).Assembly.GetType("S00_DanhMuc.S00M_DanhMuc").GetField("tmp").SetValue(Nothing, Nothing)
+        Sql("rename table S00T_CongTy to S00T_CongTy_off")
+        Try
+            Press(f, Keys.F8)
+        Finally
+            Sql("rename table S00T_CongTy_off to S00T_CongTy")
+        End Try
+        Assert.StartsWith("Lỗi: ", Messages.Single())
     End Sub
 End Class

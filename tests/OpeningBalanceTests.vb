@@ -170,6 +170,7 @@ Public Class OpeningBalanceTests
         Add(f)
         Assert.Contains("Số lượng phải lớn hơn 0." & vbCrLf & "Đã tồn tại hàng hoá và kho hàng này trên lưới." & vbCrLf, Messages)
         Assert.Equal(1, Sql("select ID from S00T_DKTonKho where MaHang = @p0", "TKT2").Rows.Count)
+        RefusedAfterEdit(f, "S00T_DKTonKho", "MaHang", "TKT2", "txtSoLuong", "Đã tồn tại hàng hoá và kho hàng này trên lưới.")
 
         MakePartner("CNT3", 4)
         f = OpenFromMenu("Button6")
@@ -191,6 +192,105 @@ Public Class OpeningBalanceTests
         Add(f)
         Add(f)
         Assert.Contains("Số tiền phải lớn hơn 0." & vbCrLf & "Đã tồn tại hình thức này trên lưới." & vbCrLf, Messages)
-        Assert.Equal(1, Sql("select ID from S00T_DKTien where MaHTTToan = @p0", "DKT2").Rows.Count)
+        RefusedAfterEdit(f, "S00T_DKTien", "MaHTTToan", "DKT2", "txtGiaTri", "Đã tồn tại hình thức này trên lưới.")
+    End Sub
+
+    ' Once an edit of the row of code is saved, a new entry of the same key is refused as well.
+    Private Sub RefusedAfterEdit(f As Form, table As String, key As String, code As String, amount As String, message As String)
+        Dim rows = Function() Sql("select ID from " & table & " where " & key & " = @p0", code).Rows
+        PressOn(f, rows()(0)(0), Keys.F2)
+        Add(f)
+        Box(f, amount).aaText = "4"
+        Add(f)
+        Assert.Equal(message & vbCrLf, Messages.Last())
+        Assert.Equal(1, rows().Count)
+    End Sub
+
+    ' F2 on one row, F5 (Yes) on another, then the edit is saved: it reaches the row picked, which keeps its ID.
+    Private Sub EditAfterDelete(button As String, table As String, key As String, a As String, b As String, amount As String)
+        Dim id = Function(k As String) Sql("select ID from " & table & " where " & key & " = @p0", k)
+        Dim idA = id(a).Rows(0)(0)
+        Dim f = OpenFromMenu(button)
+        PressOn(f, idA, Keys.F2)
+        Answer("Yes")
+        PressOn(f, id(b).Rows(0)(0), Keys.F5)
+        Box(f, amount).aaText = "777"
+        Add(f)
+        Assert.Equal(0, id(b).Rows.Count)
+        Dim t = Sql("select ID, " & amount.Substring(3) & " from " & table & " where " & key & " = @p0", a)
+        Assert.Equal(1, t.Rows.Count)
+        Assert.Equal(idA, t.Rows(0)(0))
+        Assert.Equal(777D, CDec(t.Rows(0)(1)))
+    End Sub
+
+    <Fact>
+    Public Sub EditGoesOnAfterAnotherRowIsDeleted()
+        For Each c In {"TKT3", "TKT4"}
+            MakeGoods(c)
+            Sql("insert into S00T_DKTonKho (MaHang, MaKho, SoLuong, Nam) values (@p0, @p0, 1, @p1)", c, Now.Year)
+        Next
+        EditAfterDelete("Button5", "S00T_DKTonKho", "MaHang", "TKT3", "TKT4", "txtSoLuong")
+        For Each c In {"CNT4", "CNT5"}
+            MakePartner(c, 4)
+            Sql("insert into S00T_DKCongNoCT (LoaiCN, MaCT, MaKH, SoTien, Nam) values (@p0, @p1, @p1, 1, @p2)", "PhaiThu", c, Now.Year)
+        Next
+        EditAfterDelete("Button6", "S00T_DKCongNoCT", "MaKH", "CNT4", "CNT5", "txtSoTien")
+        Assert.Equal("CNT4", Sql("select MaCT from S00T_DKCongNoCT where MaKH = @p0", "CNT4").Rows(0)(0))
+        For Each c In {"DKT3", "DKT4"}
+            MakeMethod(c)
+            Sql("insert into S00T_DKTien (MaHTTToan, GiaTri, Nam) values (@p0, 1, @p1)", c, Now.Year)
+        Next
+        EditAfterDelete("Button15", "S00T_DKTien", "MaHTTToan", "DKT3", "DKT4", "txtGiaTri")
+    End Sub
+
+    ' A save the database refuses (a note too long) is not sent again with the next one.
+    <Fact>
+    Public Sub CongNoCT_FailedSaveIsNotSentAgain()
+        MakePartner("CNT6", 4)
+        Dim f = OpenFromMenu("Button6")
+        Combo(f, "cboMaKH").aaValueCode = "CNT6"
+        Box(f, "txtSoTien").aaText = "100"
+        Box(f, "txtMota").aaText = New String("x"c, 1001)
+        Add(f)
+        Assert.StartsWith("Lỗi:", Messages.Last())
+        Box(f, "txtMota").aaText = "Ghi chú"
+        Add(f)
+        Dim t = Sql("select Mota from S00T_DKCongNoCT where MaKH = @p0", "CNT6")
+        Assert.Equal(1, t.Rows.Count)
+        Assert.Equal("Ghi chú", t.Rows(0)(0))
+    End Sub
+
+    ' Types into a footer filter box and leaves it, as the user does.
+    Private Shared Sub Filter(f As Form, g As Control, name As String, text As String)
+        Box(f, name).Focus()
+        Box(f, name).aaText = text
+        g.Focus()
+        Pump()
+    End Sub
+
+    ' The footer filters take an empty year and a quote and the grid is drawn again; Enter in the note saves
+    ' only while the add button is allowed.
+    <Fact>
+    Public Sub FiltersAndEnterInTheNote()
+        MakeGoods("TKT5")
+        MakeGoods("TKT6")
+        Sql("insert into S00T_DKTonKho (MaHang, MaKho, SoLuong, Nam) values (@p0, @p0, 1, @p1)", "TKT5", Now.Year)
+        Dim f = OpenFromMenu("Button5")
+        Dim g = Ctl(Of sg_Controls.sg_Grid)(f, "g")
+        Filter(f, g, "txtDKL_Nam", "")
+        Filter(f, g, "txtDKL_MaHang", "TKT5")
+        Assert.True(g.Redraw)
+        Assert.Equal({"TKT5"}, Enumerable.Range(1, g.Rows.Count - 1).Select(Function(i) CStr(g(i, "MaHang"))).ToArray())
+        Ctl(Of Button)(f, "btnAdd").Enabled = False
+        Combo(f, "cboMaHang").aaValueCode = "TKT6"
+        Combo(f, "cboMaKho").aaValueCode = "TKT6"
+        Box(f, "txtSoLuong").aaText = "2"
+        Press(Box(f, "txtMota").Controls.OfType(Of TextBox)().First(), Keys.Enter)
+        Assert.Equal(0, Sql("select ID from S00T_DKTonKho where MaHang = @p0", "TKT6").Rows.Count)
+
+        f = OpenFromMenu("Button6")
+        g = Ctl(Of sg_Controls.sg_Grid)(f, "g")
+        Filter(f, g, "txtDKL_MaCT", "O'")
+        Assert.True(g.Redraw)
     End Sub
 End Class

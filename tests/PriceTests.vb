@@ -99,6 +99,10 @@ Public Class PriceTests
         Ctl(Of RadioButton)(f, "radTangPhanTram").Checked = True
         Ctl(Of Button)(f, "btnDieuChinh").PerformClick()
         Assert.Equal(55000.0, CDbl(g(r, "PGT2")))
+        ' An empty value adjusts nothing.
+        Ctl(Of sg_TextBox)(f, "txtGiaTri").aaText = ""
+        Ctl(Of Button)(f, "btnDieuChinh").PerformClick()
+        Assert.Equal(55000.0, CDbl(g(r, "PGT2")))
         Press(f, Keys.F4)
         Assert.Equal(55000.0, CDbl(Sql("select PGT2 from S00T_BangGia where MaHang = @p0", "HGT2").Rows(0)(0)))
 

@@ -80,8 +80,8 @@ Public MustInherit Class UiTest
         Return Application.OpenForms.OfType(Of T)().LastOrDefault()
     End Function
 
-    ''' <summary>Presses a key on the form, which sees it first (KeyPreview).</summary>
-    Protected Shared Sub Press(form As Form, key As Keys)
+    ''' <summary>Presses a key on the form, which sees it first (KeyPreview), or on a control.</summary>
+    Protected Shared Sub Press(form As Control, key As Keys)
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, {New KeyEventArgs(key)})
         Pump()
     End Sub

@@ -124,12 +124,16 @@ Public Class VipTests
         Assert.True(Ctl(Of Button)(f, "btnF2").Enabled)
     End Sub
 
-    ' Bỏ qua on the list's first filter closes the list; on a later one (F6) it keeps the rows shown.
+    ' Bỏ qua or the title bar on the list's first filter closes the list; on a later one (F6) Bỏ qua keeps
+    ' the rows shown.
     <Fact>
     Public Sub CancelledFilter()
         Sql("delete from S00T_TheVip where MaThe like @p0", "VIPT4%")
         AddCard("VIPT4A", "VIPT4 một", True)
         OnDialog(Of S00F_DKL_TheVip)(Sub(d) Ctl(Of Button)(d, "btnBoQua").PerformClick())
+        OpenFromMenu("Button17")
+        Assert.DoesNotContain(Application.OpenForms.OfType(Of S00F_BK_TheVip)(), Function(x) x.Visible)
+        OnDialog(Of S00F_DKL_TheVip)(Sub(d) d.Close())
         OpenFromMenu("Button17")
         Assert.DoesNotContain(Application.OpenForms.OfType(Of S00F_BK_TheVip)(), Function(x) x.Visible)
 

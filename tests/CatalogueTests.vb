@@ -174,12 +174,7 @@ Public Class CatalogueTests
                        ({"Button23", "S00T_NhomHangCha", noData}), ({"Button21", "S00T_ThoiDiem", noData}), ({"Button19", "S00T_Ban", noData}),
                        ({"Button7", "S00T_NhomKH", "Lỗi: " & vbCrLf})}
             Messages.Clear()
-            Sql("rename table " & s(1) & " to " & s(1) & "_off")
-            Try
-                OpenFromMenu(s(0))
-            Finally
-                Sql("rename table " & s(1) & "_off to " & s(1))
-            End Try
+            WithoutTable(s(1), Sub() OpenFromMenu(s(0)))
             Assert.StartsWith(s(2), Messages.Single())
             Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(x) x.Visible AndAlso Not TypeOf x Is S00F_Danhmuc)
         Next

@@ -236,12 +236,7 @@ Public Class GoodsTests
         Assert.Equal(before, ReadExport())
         Assert.Empty(Messages)
         GetType(S00F_Danhmuc).Assembly.GetType("S00_DanhMuc.S00M_DanhMuc").GetField("tmp").SetValue(Nothing, Nothing)
-        Sql("rename table S00T_CongTy to S00T_CongTy_off")
-        Try
-            Press(f, Keys.F8)
-        Finally
-            Sql("rename table S00T_CongTy_off to S00T_CongTy")
-        End Try
+        WithoutTable("S00T_CongTy", Sub() Press(f, Keys.F8))
         Assert.StartsWith("Lỗi: ", Messages.Single())
     End Sub
 End Class

@@ -81,8 +81,8 @@ Public MustInherit Class UiTest
     End Function
 
     ''' <summary>Presses a key on the form, which sees it first (KeyPreview), or on a control.</summary>
-    Protected Shared Sub Press(form As Control, key As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, {New KeyEventArgs(key)})
+    Protected Shared Sub Press(target As Control, key As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {New KeyEventArgs(key)})
         Pump()
     End Sub
 
@@ -95,6 +95,16 @@ Public MustInherit Class UiTest
         Next
         Return o.ExecCommand_ReturnTable(o.Get_NewCommand)
     End Function
+
+    ''' <summary>Runs action while the table can't be read (it is renamed meanwhile).</summary>
+    Protected Shared Sub WithoutTable(table As String, action As Action)
+        Sql("rename table " & table & " to " & table & "_off")
+        Try
+            action()
+        Finally
+            Sql("rename table " & table & "_off to " & table)
+        End Try
+    End Sub
 
     ''' <summary>Forgets the window handlers that were not used.</summary>
     Protected Sub ClearDialogs()

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Form for one VIP card. Mode holds 0 new, 2 edit, 3 saved or 4 read only, and it decides which
-''' buttons are enabled and whether closing asks for confirmation.
+''' Form for one VIP card. Mode holds New_Mode, Modify_Mode, Save_Mode or ReadOnly_Mode, and it
+''' decides which buttons are enabled and whether closing asks for confirmation.
 ''' </summary>
 Public Class S00F_TheVip
     Private sec As sg_Sercurity.sg_Sercurity
@@ -21,7 +21,7 @@ Public Class S00F_TheVip
         o = New sys_ConData.sys_ConData
         sec = New sg_Sercurity.sg_Sercurity
         lg = "v"
-        Mode = 0 'Them moi
+        Mode = sys_InheritsForm.CStatus_Form.Status_Form.New_Mode
         strMaThe = ""
         fCT = New sys_COUNTER.sys_cCounter
     End Sub
@@ -34,7 +34,7 @@ Public Class S00F_TheVip
         o = objData
         lg = strLang
         strUser = User
-        Mode = 0 'Them moi
+        Mode = sys_InheritsForm.CStatus_Form.Status_Form.New_Mode
         strMaThe = ""
         fCT = New sys_COUNTER.sys_cCounter
     End Sub
@@ -48,17 +48,17 @@ Public Class S00F_TheVip
         o = objData
         lg = strLang
         strUser = User
-        Mode = 4 ' Read only
+        Mode = sys_InheritsForm.CStatus_Form.Status_Form.ReadOnly_Mode
         fCT = New sys_COUNTER.sys_cCounter
     End Sub
     Private Sub S00F_TheVip_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
             LoadData()
-            ' Mode is set by the constructor: 0 when no code is passed, 4 when one is.
-            If Mode = 0 Then 'Them moi
+            ' Mode is set by the constructor: New_Mode when no code is passed, ReadOnly_Mode when one is.
+            If Mode = sys_InheritsForm.CStatus_Form.Status_Form.New_Mode Then
                 Me.NewMode()
-            ElseIf Mode = 4 Then 'Readonly
+            ElseIf Mode = sys_InheritsForm.CStatus_Form.Status_Form.ReadOnly_Mode Then
                 Me.ReadOnlyMode()
             End If
             sec.aaSet_Control(Me, lg)
@@ -214,7 +214,7 @@ Public Class S00F_TheVip
     Private Sub Save()
         Try
             'insert
-            If Mode = 0 And sdCT Then
+            If Mode = sys_InheritsForm.CStatus_Form.Status_Form.New_Mode And sdCT Then
                 ' The code is read from the counter again at save time rather than reusing the one
                 ' shown in NewMode. It is written into drInfo after GetDataControl has copied the
                 ' controls, so this value is the one stored.
@@ -226,7 +226,7 @@ Public Class S00F_TheVip
             ' The rows in dtInfo are written according to their row state: an added row is
             ' inserted and a modified row is updated.
             o.UpdateTable(o.Get_NewCommand, dtInfo)
-            If Mode = 0 Then
+            If Mode = sys_InheritsForm.CStatus_Form.Status_Form.New_Mode Then
                 ' The counter is advanced only for a new card, and inside the same try block, so a
                 ' failed insert skips it.
                 Me.TangCongTo()
@@ -234,7 +234,7 @@ Public Class S00F_TheVip
             o.CommitTransaction()
         Catch ex As Exception
             o.RollBackTransaction()
-            If Mode = 0 Then
+            If Mode = sys_InheritsForm.CStatus_Form.Status_Form.New_Mode Then
                 ' SetAdded is only allowed on an unchanged row, so AcceptChanges must run first.
                 ' Without these two lines a retried save would not insert the row again.
                 dtInfo.AcceptChanges()
@@ -264,7 +264,7 @@ Public Class S00F_TheVip
             ' switches to edit mode on that row.
             If dtInfo.Rows.Count = 0 Then
                 drInfo = dtInfo.NewRow
-                Mode = 0 'Them moi
+                Mode = sys_InheritsForm.CStatus_Form.Status_Form.New_Mode
                 dtInfo.Rows.Add(drInfo)
                 txtMaThe.aaText = Me.GetCongTo
                 Me.SetEnableControl(True)
@@ -282,7 +282,7 @@ Public Class S00F_TheVip
                 End If
             ElseIf dtInfo.Rows.Count > 0 Then
                 drInfo = dtInfo.Rows(0)
-                Mode = 2 ' Edit
+                Mode = sys_InheritsForm.CStatus_Form.Status_Form.Modify_Mode
                 Me.SetDataControl()
                 Me.SetEnableControl(True)
                 Me.EnableButton(False, True, True, False)
@@ -306,7 +306,7 @@ Public Class S00F_TheVip
             ' If no row matches the code, the controls and buttons are left as designed.
             If dtInfo.Rows.Count > 0 Then
                 drInfo = dtInfo.Rows(0)
-                Mode = 4 ' ReadOnlyMode
+                Mode = sys_InheritsForm.CStatus_Form.Status_Form.ReadOnly_Mode
                 Me.SetDataControl()
                 Me.SetEnableControl(False)
                 Me.EnableButton(True, True, False, True)
@@ -321,7 +321,7 @@ Public Class S00F_TheVip
     End Sub
     Private Sub EditMode()
         Try
-            Mode = 2 ' Edit
+            Mode = sys_InheritsForm.CStatus_Form.Status_Form.Modify_Mode
             Me.SetEnableControl(True)
             txtMaThe.Enabled = False
             Me.EnableButton(False, True, True, True)
@@ -335,12 +335,12 @@ Public Class S00F_TheVip
         Me.SetEnableControl(False)
         Me.EnableButton(True, True, False, True)
         txtMaThe.Enabled = False
-        Mode = 3 ' Save
+        Mode = sys_InheritsForm.CStatus_Form.Status_Form.Save_Mode
     End Sub
     Private Sub S00F_TheVip_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Only new and edit modes ask before closing. Saved and read-only forms close without a
         ' prompt.
-        If Mode = 0 Or Mode = 2 Then ' Them moi hoac sua
+        If Mode = sys_InheritsForm.CStatus_Form.Status_Form.New_Mode Or Mode = sys_InheritsForm.CStatus_Form.Status_Form.Modify_Mode Then ' Them moi hoac sua
             ' The language check ignores case, and any value other than "v" uses the E messages.
             If MessageBox.Show(IIf(lg.ToLower = "v", S00M_DanhMuc.MsgCloseV, S00M_DanhMuc.MsgCloseE), _
                 IIf(lg.ToLower = "v", S00M_DanhMuc.MsgTitleV, S00M_DanhMuc.MsgTitleE), _

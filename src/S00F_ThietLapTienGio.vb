@@ -62,7 +62,7 @@ Public Class S00F_ThietLapTienGio
     End Sub
     Public Sub GetDataThietLapTienGioNgayThuong()
         Try
-            o.Add_NewCommand("S00S_GetDataTienGio_NgayThuong", 1)
+            o.Add_NewCommand("S00S_GetDataTienGio_NgayThuong", sys_ConData.sys_ConData.cmdType.StoredProcedure)
             o.Add_MyParametersCommand("@lang", SqlDbType.NVarChar, lg)
             dtTienGioNgayThuong = o.ExecCommand_ReturnTable(o.Get_NewCommand)
         Catch ex As Exception
@@ -77,7 +77,7 @@ Public Class S00F_ThietLapTienGio
         Try
             o.BeginTransaction()
 
-            o.Add_NewCommand("Select * from S00T_ThietLapTienGioNgayThuong", 0)
+            o.Add_NewCommand("Select * from S00T_ThietLapTienGioNgayThuong", sys_ConData.sys_ConData.cmdType.Text)
             o.UpdateTable(o.Get_NewCommand, dtTienGioNgayThuong)
             o.CommitTransaction()
 
@@ -88,7 +88,7 @@ Public Class S00F_ThietLapTienGio
     End Sub
     Private Sub GetDataThietLapTienGioNgayLe()
         Try
-            o.Add_NewCommand("S00S_GetDataTienGio_NgayLe", 1)
+            o.Add_NewCommand("S00S_GetDataTienGio_NgayLe", sys_ConData.sys_ConData.cmdType.StoredProcedure)
             o.Add_MyParametersCommand("@lang", SqlDbType.NVarChar, lg)
             dtTienGioNgayLe = o.ExecCommand_ReturnTable(o.Get_NewCommand)
         Catch ex As Exception
@@ -97,7 +97,7 @@ Public Class S00F_ThietLapTienGio
     End Sub
     Private Sub GetDataNgayLe()
         ' Style 112 gives yyyymmdd text, so the text order matches date order.
-        o.Add_NewCommand("Select * from S00T_ThietLapNgayLe order by convert(varchar(8),NgayLe,112) asc", 0)
+        o.Add_NewCommand("Select * from S00T_ThietLapNgayLe order by convert(varchar(8),NgayLe,112) asc", sys_ConData.sys_ConData.cmdType.Text)
         dtNgayLe = o.ExecCommand_ReturnTable(o.Get_NewCommand)
     End Sub
     ''' <summary>
@@ -108,9 +108,9 @@ Public Class S00F_ThietLapTienGio
         Try
             o.BeginTransaction()
 
-            o.Add_NewCommand("Select * from S00T_ThietLapTienGioNgayLe_CuoiTuan", 0)
+            o.Add_NewCommand("Select * from S00T_ThietLapTienGioNgayLe_CuoiTuan", sys_ConData.sys_ConData.cmdType.Text)
             o.UpdateTable(o.Get_NewCommand, dtTienGioNgayLe)
-            o.Add_NewCommand("Select * from S00T_ThietLapNgayLe", 0)
+            o.Add_NewCommand("Select * from S00T_ThietLapNgayLe", sys_ConData.sys_ConData.cmdType.Text)
             o.UpdateTable(o.Get_NewCommand, dtNgayLe)
 
             o.CommitTransaction()

@@ -115,7 +115,7 @@ Public Class S00F_ThoiDiem
             ' The whole table is written in one transaction. Any failure rolls it all back and is
             ' rethrown, so F4 shows the failure message.
             o.BeginTransaction()
-            o.Add_NewCommand("SELECT * FROM S00T_ThoiDiem", sys_ConData.sys_ConData.cmdType.text)
+            o.Add_NewCommand("SELECT * FROM S00T_ThoiDiem", sys_ConData.sys_ConData.cmdType.Text)
             o.UpdateTable(o.Get_NewCommand(), dtInfo)
             o.CommitTransaction()
         Catch ex As Exception

@@ -39,7 +39,7 @@ Public Class S00F_BK_HangHoa
     End Sub
 
     Private Sub S00F_BK_HangHoa_aaSaveFormatGrids(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.aaSaveFormatGrids
-        sys_Utility.sys_Utility.SaveFormatGrid(CType(g, C1FlexGrid), "S00F_BK_HangHoa.g")
+        sys_Utility.sys_Utility.SaveFormatGrid(g, "S00F_BK_HangHoa.g")
     End Sub
 
     Private Sub S00F_BK_HangHoa_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -220,7 +220,7 @@ Public Class S00F_BK_HangHoa
     End Sub
     Private Sub FormatGrid()
         Try
-            sys_Utility.sys_Utility.SetFormatGrid(CType(g, C1FlexGrid), "S00F_BK_HangHoa.g", o, lg)
+            sys_Utility.sys_Utility.SetFormatGrid(g, "S00F_BK_HangHoa.g", o, lg)
             Dim i As Integer
             For i = 1 To g.Cols.Count - 1
                 ' A saved width of 0 to 2 hides the column, so this must run after SetFormatGrid

@@ -99,11 +99,10 @@ Public Class S00F_Ban
     Private Sub g_AfterDataRefresh(ByVal sender As Object, _
                               ByVal e As System.ComponentModel.ListChangedEventArgs) _
                               Handles gTable.AfterDataRefresh
-        Dim formatString As String = "{0}"
         ' Inserts a level-0 node row above each run of equal values in grid column 2, captioned
         ' with that value. No aggregate is computed. This fires when DataSource is set, so the
         ' node rows exist before the loops in SetupGridAreaAndTable run.
-        gTable.Subtotal(AggregateEnum.None, 0, 2, 8, formatString)
+        gTable.Subtotal(AggregateEnum.None, 0, 2, 8, "{0}")
         gTable.Tree.Show(1)
     End Sub
 
@@ -338,8 +337,6 @@ Public Class S00F_Ban
             End Try
 
             For Each rSum In gTable.Rows
-                Dim strSum As String = ""
-
                 If rSum.IsNode = True Then
 
                     If rSum.Node.Level = 0 Then
@@ -400,7 +397,7 @@ Public Class S00F_Ban
     ''' </summary>
     Function MergeData_Area(ByVal dtTable As DataTable, ByVal dtArea As DataTable) As DataTable
         Try
-            Dim cở, i, j As Integer
+            Dim i, j As Integer
             Dim rowt, drRow As DataRow
             Dim dt As New DataTable
             Dim dataRows() As DataRow
@@ -413,7 +410,6 @@ Public Class S00F_Ban
             dt.Columns.Add("Col4")
             dt.Columns.Add("Col5")
 
-            cở = 0
             i = 2
 
             For Each rowt In dtArea.Rows
@@ -429,7 +425,6 @@ Public Class S00F_Ban
                     ' with no tables still gets one row with only MaKV and TenKV.
                     If i = 7 And j < dataRows.Length Then
                         i = 2
-                        cở += 1
                         drRow = dt.NewRow()
                         dt.Rows.Add(drRow)
                         drRow("MaKV") = rowt("Code")

@@ -84,7 +84,7 @@ Public Class S00F_BangGia
 
     Public Function GetDataPriceList() As DataTable
         Try
-            Dim dt As New DataTable
+            Dim dt As DataTable
             ' Returns one row per item with a column per price table code. formatgridgPrice later
             ' renames those columns to the table names.
             o.Add_NewCommand("S00S_GetData_BangGia", sys_ConData.sys_ConData.cmdType.StoredProcedure)
@@ -373,17 +373,11 @@ Public Class S00F_BangGia
     ''' rows are made read-only.
     ''' </summary>
     Private Sub Format_TH(ByVal g As sg_Controls.sg_Grid)
-        Dim option_group_tmp As String
-        Dim val_tmp As String
-        Dim dispStr As String
         For Each row As Row In g.Rows
-            option_group_tmp = ""
 
             If row.IsNode() AndAlso row.Node.Level = 0 Then
                 row.AllowEditing = False
                 row.Style.ForeColor = Color.Black
-                val_tmp = ""
-                dispStr = ""
                 For r As Integer = row.Index + 1 To g.Rows.Count - 1
                     Dim nr As Row
                     nr = g.Rows(r)
@@ -406,8 +400,7 @@ Public Class S00F_BangGia
     ''' are grouped on column 2 with no aggregate, and the caption "{0}" shows the group value.
     ''' </summary>
     Private Sub gPrice_AfterDataRefresh(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles gPrice.AfterDataRefresh
-        Dim str As String = "{0}"
-        gPrice.Subtotal(AggregateEnum.None, 0, 2, 8, str)
+        gPrice.Subtotal(AggregateEnum.None, 0, 2, 8, "{0}")
         gPrice.Tree.Show(1)
     End Sub
 
@@ -581,7 +574,7 @@ Public Class S00F_BangGia
         Try
             If tabBangGia.SelectedIndex = 0 Then
             ElseIf tabBangGia.SelectedIndex = 1 Then
-                Dim dt As New DataTable
+                Dim dt As DataTable
                 dt = gPrice.DataSource
                 If dt Is Nothing OrElse dt.Rows.Count = 0 Then Exit Sub
                 Dim file As New SaveFileDialog

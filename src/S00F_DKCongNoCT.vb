@@ -143,9 +143,8 @@ Public Class S00F_DKCongNoCT
 
     Private Sub LoadData(ByVal Type As Integer)
         Try
-            Dim TB As New DataTable
             Dim db_S00 As New S00_DanhMuc.S00C_DanhMuc(o, lg)
-            Dim dtCN As New DataTable
+            Dim dtCN As DataTable
             dtCN = db_S00.GetCodeName_LoaiCN
             cboLoaiCN.aaDataSource = dtCN
             ' Type 0 is the first load. The refresh link passes 1, which only reloads the debt
@@ -371,7 +370,7 @@ Public Class S00F_DKCongNoCT
     ''' </summary>
     Private Sub cboLoaiCN_aaItemChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboLoaiCN.aaItemChanged
         Try
-            Dim TB As New DataTable
+            Dim TB As DataTable
             Dim db_S00 As New S00_DanhMuc.S00C_DanhMuc(o, lg)
             If cboLoaiCN.aaValueCode = "PhaiThu" Then
                 TB = db_S00.GetCodeName_KhachHang

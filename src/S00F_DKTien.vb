@@ -139,7 +139,7 @@ Public Class S00F_DKTien
 
     Private Sub LoadData(ByVal Type As Integer)
         Try
-            Dim dt As New DataTable
+            Dim dt As DataTable
             Dim Obj As New S00C_DanhMuc(o, lg)
             dt = CType(Obj.GetCodeName_HinhThucTT, DataTable)
             Me.cboMaHTTToan.aaDataSource = dt

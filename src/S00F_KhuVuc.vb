@@ -16,7 +16,6 @@ Public Class S00F_KhuVuc
         o = New sys_ConData.sys_ConData
         sec = New sg_Sercurity.sg_Sercurity()
         lg = "v"
-        Return
     End Sub
 
     Public Sub New(ByVal objData As sys_ConData.sys_ConData, ByVal objSec As sg_Sercurity.sg_Sercurity, ByVal strLang As String, ByVal User As String)
@@ -26,7 +25,6 @@ Public Class S00F_KhuVuc
         o = objData
         lg = strLang
         strUser = User
-        Return
     End Sub
 
 

@@ -37,7 +37,7 @@ Partial Public Class S00F_NhomHang
 
     Public lg As String = "v"
     Private strUser As String = ""
-    Private dtNhomHangCha As New DataTable
+    Private dtNhomHangCha As DataTable
 
 #Region " Form action"
     ''' <summary>

@@ -5,7 +5,7 @@ Public Class S00F_BK_HangHoa
     Dim o As sys_ConData.sys_ConData
     Public lg As String = "v"
     Dim strUser As String = ""
-    Dim strMaHang As String, iLoaiHH As String, strTenHang As String, strNhomHang As String
+    Dim strMaHang As String, strLoaiHH As String, strTenHang As String, strNhomHang As String
     Dim dTuNgay As Date, dDenNgay As Date, bSuDung As Boolean
     Dim dtFind As DataTable
     Dim fClose As Boolean = False
@@ -96,7 +96,7 @@ Public Class S00F_BK_HangHoa
             tmp.CreateTemplate(strFile, strTemplate, oExcel, wBook, wSheets, 1)
 
             ' Dinh nghia vi tri cot dau tien , cot truoc cot thoi gian
-            Const CostBegin As Integer = 1
+            Const ColBegin As Integer = 1
             iRowBegin = 14
             If dtExcel.Rows.Count > 2 Then
                 ' Rows are added only past the second record. For example, 10 records insert 8
@@ -112,9 +112,9 @@ Public Class S00F_BK_HangHoa
             Next
             If dtCompany.Rows.Count > 0 Then
                 ' The three header rows are written only when company info returns a row.
-                tmp.XuatDuLieu(oExcel, wBook, wSheets, dtCompany.Rows(0).Item("CompanyName"), 0, CostBegin - 1, 0, 1, , , , sys_ExportExcel.sys_ExportExcel.isTextAlign.AlignLeft, , True)
-                tmp.XuatDuLieu(oExcel, wBook, wSheets, dtCompany.Rows(0).Item("CompanyAddress"), 1, CostBegin - 1, 1, 1, , , , sys_ExportExcel.sys_ExportExcel.isTextAlign.AlignCenter, , True)
-                tmp.XuatDuLieu(oExcel, wBook, wSheets, dtCompany.Rows(0).Item("Tel"), 2, CostBegin - 1, 2, 1, , , , sys_ExportExcel.sys_ExportExcel.isTextAlign.AlignCenter, , True)
+                tmp.XuatDuLieu(oExcel, wBook, wSheets, dtCompany.Rows(0).Item("CompanyName"), 0, ColBegin - 1, 0, 1, , , , sys_ExportExcel.sys_ExportExcel.isTextAlign.AlignLeft, , True)
+                tmp.XuatDuLieu(oExcel, wBook, wSheets, dtCompany.Rows(0).Item("CompanyAddress"), 1, ColBegin - 1, 1, 1, , , , sys_ExportExcel.sys_ExportExcel.isTextAlign.AlignCenter, , True)
+                tmp.XuatDuLieu(oExcel, wBook, wSheets, dtCompany.Rows(0).Item("Tel"), 2, ColBegin - 1, 2, 1, , , , sys_ExportExcel.sys_ExportExcel.isTextAlign.AlignCenter, , True)
             End If
             tmp.CreateTemplate_Destroy(oExcel, wBook, wSheets)
             Try
@@ -170,7 +170,7 @@ Public Class S00F_BK_HangHoa
             Try
                 fClose = False
                 Me.strMaHang = MaHang
-                Me.iLoaiHH = LoaiHH
+                Me.strLoaiHH = LoaiHH
                 Me.strTenHang = TenHang
                 Me.strNhomHang = NhomHang
                 Me.dTuNgay = TuNgay
@@ -197,7 +197,7 @@ Public Class S00F_BK_HangHoa
             o.Add_MyParametersCommand("@MaHang", SqlDbType.NVarChar, strMaHang)
             o.Add_MyParametersCommand("@TenHang", SqlDbType.NVarChar, strTenHang)
             o.Add_MyParametersCommand("@NhomHang", SqlDbType.NVarChar, strNhomHang)
-            o.Add_MyParametersCommand("@LoaiHH", SqlDbType.NVarChar, iLoaiHH)
+            o.Add_MyParametersCommand("@LoaiHH", SqlDbType.NVarChar, strLoaiHH)
             ' Dates go to the procedure as text in DateForSQL's format, not as date parameters.
             o.Add_MyParametersCommand("@TuNgay", SqlDbType.NVarChar, sys_Utility.sys_Utility.DateForSQL(dTuNgay))
             o.Add_MyParametersCommand("@DenNgay", SqlDbType.NVarChar, sys_Utility.sys_Utility.DateForSQL(dDenNgay))
@@ -290,7 +290,7 @@ Public Class S00F_BK_HangHoa
         End Try
     End Sub
 
-    Private Sub txtMaHang_aaValidated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMaHang.Validated, txtTenHang.Validated
+    Private Sub txtMaHang_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMaHang.Validated, txtTenHang.Validated
         Try
             g.Redraw = False
             ' Either box reapplies both filters on Validated, and FormatGrid rebuilds subtotals

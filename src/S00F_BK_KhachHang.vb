@@ -261,7 +261,7 @@ Public Class S00F_BK_KhachHang
         End Try
     End Sub
 #End Region
-    Private Sub txtMaBG_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMaKH.Validated, txtTenKH.Validated
+    Private Sub txtMaKH_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMaKH.Validated, txtTenKH.Validated
         Try
             g.Redraw = False
             ' Quotes are doubled to keep the DataView filter syntax valid. An empty box gives like

@@ -96,7 +96,7 @@ Public Class S00F_Ban
 #End Region
 
 
-    Private Sub g_AfterDataRefresh(ByVal sender As Object, _
+    Private Sub gTable_AfterDataRefresh(ByVal sender As Object, _
                               ByVal e As System.ComponentModel.ListChangedEventArgs) _
                               Handles gTable.AfterDataRefresh
         ' Inserts a level-0 node row above each run of equal values in grid column 2, captioned
@@ -299,7 +299,7 @@ Public Class S00F_Ban
     Sub SetupGridAreaAndTable()
         Try
             Dim rSum As Row
-            Dim ctrl As C1.Win.C1FlexGrid.CellStyle
+            Dim cs As C1.Win.C1FlexGrid.CellStyle
 
             gTable.DataSource = MergeData_Area(dtInfo, dtKhuVuc)
             gTable.SelectionMode = SelectionModeEnum.Cell
@@ -310,11 +310,11 @@ Public Class S00F_Ban
             gTable.Styles.Normal.Border.Style = C1.Win.C1FlexGrid.BorderStyleEnum.Raised
             gTable.Styles.Normal.Trimming = StringTrimming.EllipsisCharacter
 
-            ctrl = gTable.Styles(CellStyleEnum.Subtotal0)
+            cs = gTable.Styles(CellStyleEnum.Subtotal0)
 
-            ctrl.BackColor = Color.FromArgb(228, 219, 193)
-            ctrl.ForeColor = Color.Black
-            ctrl.Font = New Font("tahoma", 10, FontStyle.Bold, GraphicsUnit.Point)
+            cs.BackColor = Color.FromArgb(228, 219, 193)
+            cs.ForeColor = Color.Black
+            cs.Font = New Font("tahoma", 10, FontStyle.Bold, GraphicsUnit.Point)
 
             ' Painting is suspended while the grid is rebuilt and styled, and turned back on
             ' below.

@@ -66,13 +66,13 @@ Public Class S00F_ChiPhi
     Private Sub btnF4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnF4.Click
         Try
             g.aaDeleteRowNull()
-            Dim strMaPhi As String = ""
+            Dim strMess As String = ""
             Dim dr As DataRow
             For Each dr In dtInfo.Rows
                 ' Deleted and Detached rows are skipped because their field values cannot be read.
                 If dr.RowState <> DataRowState.Deleted And dr.RowState <> DataRowState.Detached Then
-                    If KiemTraQuyTacNhapMaChuongTrinh(dr("MaPhi").ToString, strMaPhi) = False Then
-                        MsgBox("Mã phí " & strMaPhi, MsgBoxStyle.OkOnly, "Thong Bao")
+                    If KiemTraQuyTacNhapMaChuongTrinh(dr("MaPhi").ToString, strMess) = False Then
+                        MsgBox("Mã phí " & strMess, MsgBoxStyle.OkOnly, "Thong Bao")
                         ' The first invalid code stops the save before anything is written.
                         Exit Sub
                     End If

@@ -8,7 +8,7 @@ Public Class S00F_DKL_KhachHang
     ''' Every close raises aaEventFinding, including a failed load and a cancel, so the caller must
     ''' read bFind to tell a confirm from a cancel.
     ''' </summary>
-    Private Sub S00F_DKL_HangHoa_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub S00F_DKL_KhachHang_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim bLoai As Integer = 0
         If chkNV.aaChecked Then bLoai = bLoai + 1
         If chkNCC.aaChecked Then bLoai = bLoai + 2

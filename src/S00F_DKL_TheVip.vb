@@ -55,7 +55,7 @@ Public Class S00F_DKL_TheVip
         lg = strLang
         o = objData
     End Sub
-    Private Sub S00F_DKL_KhachHang_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub S00F_DKL_TheVip_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             LoadData()
             sec.aaSet_Control(Me, lg)

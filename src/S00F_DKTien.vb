@@ -112,7 +112,7 @@ Public Class S00F_DKTien
             ' Saves all pending changes in dtInfo, then reloads. The reload replaces dtInfo, so
             ' drInfo no longer points into the bound table.
             SaveData()
-            GetData_CongNoKH()
+            GetData_DKTien()
         Catch ex As Exception
             MsgBox("Lỗi:" & vbCrLf & ex.Message, , "ThongBao")
         End Try
@@ -126,7 +126,7 @@ Public Class S00F_DKTien
             rowIndex = g.Row
             If MsgBox("Bạn có chắc muốn xoá: " & g.Item(g.Row, "MaHTTToan") & " ?", MsgBoxStyle.YesNo, "Thong Bao") = MsgBoxResult.Yes Then
                 Delete(g.Item(g.Row, "ID"))
-                GetData_CongNoKH()
+                GetData_DKTien()
                 MsgBox("Xoá thành công!", , "Thong Bao")
             End If
         Catch ex As Exception
@@ -146,7 +146,7 @@ Public Class S00F_DKTien
             ' Type 0 also reloads the grid and resets the date, year and mode. The refresh link
             ' passes 1, so it reloads only the method list.
             If Type = 0 Then
-                GetData_CongNoKH()
+                GetData_DKTien()
                 Me.dtpNgayNhap.aaValue = Now
                 Me.txtNam.aaText = Now.Year
                 mode = sys_InheritsForm.CStatus_Form.Status_Form.New_Mode
@@ -156,7 +156,7 @@ Public Class S00F_DKTien
             MsgBox("Không lấy được dữ liệu." & vbCrLf & ex.Message, , "Thong Bao")
         End Try
     End Sub
-    Private Sub GetData_CongNoKH()
+    Private Sub GetData_DKTien()
         Try
             o.Add_NewCommand("S00S_GetData_DKTien", sys_ConData.sys_ConData.cmdType.StoredProcedure)
             o.Add_MyParametersCommand("@lang", SqlDbType.NVarChar, lg)

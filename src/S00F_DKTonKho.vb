@@ -132,13 +132,13 @@ Public Class S00F_DKTonKho
     Private Sub LoadData(ByVal Type As Integer)
         Try
             Dim dtHangHoa As DataTable
-            Dim sS00C_DanhMuc_ As New S00C_DanhMuc(o, lg)
-            dtHangHoa = sS00C_DanhMuc_.GetCodeName_HangHoa_NVL
+            Dim objDanhMuc As New S00C_DanhMuc(o, lg)
+            dtHangHoa = objDanhMuc.GetCodeName_HangHoa_NVL
             cboMaHang.aaDataSource = dtHangHoa
             If dtHangHoa.Rows.Count > 0 Then cboMaHang.aaSelectIndex = 0
 
             Dim dtKho As DataTable
-            dtKho = sS00C_DanhMuc_.GetCodeName_KhoHang
+            dtKho = objDanhMuc.GetCodeName_KhoHang
             cboMaKho.aaDataSource = dtKho
             If dtKho.Rows.Count > 0 Then cboMaKho.aaSelectIndex = 0
             ' Type 0 is the first load. A refresh (1) reloads only the combos and totals, keeping

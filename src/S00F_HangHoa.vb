@@ -248,9 +248,9 @@ Public Class S00F_HangHoa
             If IndexControl = 0 Then IndexControl = 1
         End If
 
-        Dim strTitle As String = ""
-        If Not KiemTraQuyTacNhapMaChuongTrinh(txtMaHang.aaText, strTitle) Then
-            strResult += "Mã hàng " & strTitle & vbCrLf
+        Dim sError As String = ""
+        If Not KiemTraQuyTacNhapMaChuongTrinh(txtMaHang.aaText, sError) Then
+            strResult += "Mã hàng " & sError & vbCrLf
             If IndexControl = 0 Then IndexControl = 1
         End If
 

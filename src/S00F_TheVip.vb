@@ -38,12 +38,12 @@ Public Class S00F_TheVip
         strMaThe = ""
         fCT = New sys_COUNTER.sys_cCounter
     End Sub
-    Public Sub New(ByVal MaKH As String, ByVal objData As sys_ConData.sys_ConData, ByVal objSec As sg_Sercurity.sg_Sercurity, _
+    Public Sub New(ByVal MaThe As String, ByVal objData As sys_ConData.sys_ConData, ByVal objSec As sg_Sercurity.sg_Sercurity, _
                    ByVal strLang As String, ByVal User As String)
         MyBase.New()
         '2. Khởi tạo giá trị cho các thành viên của form (Phương thức khởi dựng)
         Me.InitializeComponent()
-        strMaThe = MaKH
+        strMaThe = MaThe
         sec = objSec
         o = objData
         lg = strLang
@@ -189,16 +189,15 @@ Public Class S00F_TheVip
     ''' the first failing field to focus.
     ''' </summary>
     Private Function CheckDataBeforeSave() As String
-        Dim strTittle As String = ""
+        Dim strResult As String = ""
         Dim iLoi As Integer = 0
-        '.Tittle
         If txtMaThe.aaText = "" Then
-            strTittle = "Chưa nhập mã thẻ." & vbCrLf
+            strResult = "Chưa nhập mã thẻ." & vbCrLf
             If iLoi = 0 Then iLoi = 1
         End If
         Dim ss As String = ""
         If sys_Utility.sys_Utility.KiemTraQuyTacNhapMaChuongTrinh(txtMaThe.aaText, ss) = False Then
-            strTittle = strTittle & "Mã thẻ " & ss & vbCrLf
+            strResult = strResult & "Mã thẻ " & ss & vbCrLf
             If iLoi = 0 Then iLoi = 1
         End If
 
@@ -207,7 +206,7 @@ Public Class S00F_TheVip
             Case 1
                 txtMaThe.Focus()
         End Select
-        Return strTittle
+        Return strResult
     End Function
 #End Region
 #Region " Xử lý Save Delete Select Number "

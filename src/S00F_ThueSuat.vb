@@ -70,13 +70,13 @@ Public Class S00F_ThueSuat
             ' Runs before the code check, so rows removed here are not validated.
             g.aaDeleteRowNull()
 
-            Dim strCheckWhere As String = ""
+            Dim strMess As String = ""
             For Each r As DataRow In dtInfo.Rows
                 ' Deleted rows are skipped because reading their fields throws.
                 If r.RowState <> DataRowState.Deleted And r.RowState <> DataRowState.Detached Then
                     If Not sys_Utility.sys_Utility.KiemTraQuyTacNhapMaChuongTrinh(r("MaThue").ToString _
-                                                                           , strCheckWhere) Then
-                        MsgBox("Mã thuế " & strCheckWhere, , "Thong Bao")
+                                                                           , strMess) Then
+                        MsgBox("Mã thuế " & strMess, , "Thong Bao")
                         ' The first invalid code stops the save, so nothing is written.
                         Exit Sub
                     End If

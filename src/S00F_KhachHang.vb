@@ -131,7 +131,7 @@ Public Class S00F_KhachHang
             strMaKH = txtMaKH.aaText
             MsgBox("Lưu thành công!", , "Thong Bao")
         Catch ex As Exception
-            MsgBox("Lưu thất bại!" + Chr(13) + Chr(10) + _
+            MsgBox("Lưu thất bại!" + vbCrLf + _
                       ex.Message, , "Thong Bao")
         End Try
     End Sub
@@ -145,7 +145,7 @@ Public Class S00F_KhachHang
             MsgBox("Xoá thành công!", , "Thong Bao")
             Me.Close()
         Catch ex As Exception
-            MsgBox("Xoá thất bại, lý do:" + Chr(13) + Chr(10) + _
+            MsgBox("Xoá thất bại, lý do:" + vbCrLf + _
                   ex.Message, , "Thong Bao")
         End Try
     End Sub
@@ -273,20 +273,20 @@ Public Class S00F_KhachHang
         ' means every check passed.
         i = 0
         If txtMaKH.aaText = "" Then
-            s &= "Chưa nhập mã khách." & Chr(13) & Chr(10)
+            s &= "Chưa nhập mã khách." & vbCrLf
             If i = 0 Then i = 1
         End If
         Dim err As String = ""
         If Not sys_Utility.sys_Utility.KiemTraQuyTacNhapMaChuongTrinh(Me.txtMaKH.aaText, err) Then
-            s &= "Mã khách " & err & Chr(13) & Chr(10)
+            s &= "Mã khách " & err & vbCrLf
             If i = 0 Then i = 1
         End If
         If txtTenKH_V.aaText = "" Then
-            s &= "Chưa nhập tên khách." & Chr(13) & Chr(10)
+            s &= "Chưa nhập tên khách." & vbCrLf
             If i = 0 Then i = 2
         End If
         If Not chkKH.aaChecked And Not chkNCC.aaChecked And Not chkNV.aaChecked Then
-            s &= "Chưa chọn loại khách." & Chr(13) & Chr(10)
+            s &= "Chưa chọn loại khách." & vbCrLf
             If i = 0 Then i = 3
         End If
         Select Case i
@@ -416,7 +416,7 @@ Public Class S00F_KhachHang
                 chkNV.aaChecked = True
             End If
         Catch ex As Exception
-            MsgBox("Lỗi:" + Chr(13) + Chr(10) + _
+            MsgBox("Lỗi:" + vbCrLf + _
                     ex.Message, , "Thong Bao")
             Throw ex
         End Try
@@ -438,7 +438,7 @@ Public Class S00F_KhachHang
 
             End If
         Catch ex As Exception
-            MsgBox("Lỗi:" + Chr(13) + Chr(10) + _
+            MsgBox("Lỗi:" + vbCrLf + _
                   ex.Message, , "Thong Bao")
             Throw ex
         End Try
@@ -455,7 +455,7 @@ Public Class S00F_KhachHang
             txtTenKH_V.Focus()
 
         Catch ex As Exception
-            MsgBox("Lỗi:" + Chr(13) + Chr(10) + _
+            MsgBox("Lỗi:" + vbCrLf + _
                     ex.Message, , "Thong Bao")
             Throw ex
         End Try

@@ -65,7 +65,7 @@ Public Class S00F_LienKetBG
             MsgBox("Lưu thành công!", MsgBoxStyle.OkOnly, "Thông Báo")
 
         Catch ex As Exception
-            MsgBox("Lưu thất bại!" + Chr(13) + Chr(10) + ex.Message, MsgBoxStyle.OkOnly, "Thông Báo")
+            MsgBox("Lưu thất bại!" + vbCrLf + ex.Message, MsgBoxStyle.OkOnly, "Thông Báo")
         End Try
     End Sub
 
@@ -75,7 +75,7 @@ Public Class S00F_LienKetBG
             o.Add_MyParametersCommand("@lang", SqlDbType.NVarChar, lg)
             dtInfo = o.ExecCommand_ReturnTable(o.Get_NewCommand)
         Catch ex As Exception
-            MsgBox("Không lấy được dữ liệu." + Chr(13) + Chr(10) + ex.Message, MsgBoxStyle.OkOnly, "Thông Báo")
+            MsgBox("Không lấy được dữ liệu." + vbCrLf + ex.Message, MsgBoxStyle.OkOnly, "Thông Báo")
             Throw ex
         End Try
     End Sub
@@ -120,7 +120,7 @@ Public Class S00F_LienKetBG
                 g.Cols(i).AllowMerging = True
             Next
         Catch ex As Exception
-            MsgBox("Không lấy được định dạng lưới." + Chr(13) + Chr(10) + ex.Message, MsgBoxStyle.OkOnly, "Thông Báo")
+            MsgBox("Không lấy được định dạng lưới." + vbCrLf + ex.Message, MsgBoxStyle.OkOnly, "Thông Báo")
 
         End Try
     End Sub

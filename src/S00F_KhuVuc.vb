@@ -2,7 +2,6 @@ Imports sys_ConData.sys_ConData
 Imports sg_Sercurity.sg_Sercurity
 Imports sys_Utility.sys_Utility
 Imports sys_ExportExcel.sys_ExportExcel
-Imports sys_COUNTER.sys_Counter
 Public Class S00F_KhuVuc
     Private sec As sg_Sercurity.sg_Sercurity
     Private dtInfo As DataTable

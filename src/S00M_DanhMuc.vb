@@ -2,7 +2,6 @@ Imports System
 Imports System.Data
 Imports sys_ConData.sys_ConData
 Imports sys_Utility.sys_Utility
-Imports sg_COntrols.sg_Controls
 Imports sys_ExportExcel.sys_ExportExcel
 Module S00M_DanhMuc
     Private arr_f As System.Windows.Forms.FormCollection

@@ -208,15 +208,15 @@ Public Class OpeningBalanceTests
 
     ' F2 on one row, F5 (Yes) on another, then the edit is saved: it reaches the row picked, which keeps its ID.
     Private Sub EditAfterDelete(button As String, table As String, key As String, a As String, b As String, amount As String)
-        Dim id = Function(k As String) Sql("select ID from " & table & " where " & key & " = @p0", k)
-        Dim idA = id(a).Rows(0)(0)
+        Dim ids = Function(k As String) Sql("select ID from " & table & " where " & key & " = @p0", k)
+        Dim idA = ids(a).Rows(0)(0)
         Dim f = OpenFromMenu(button)
         PressOn(f, idA, Keys.F2)
         Answer("Yes")
-        PressOn(f, id(b).Rows(0)(0), Keys.F5)
+        PressOn(f, ids(b).Rows(0)(0), Keys.F5)
         Box(f, amount).aaText = "777"
         Add(f)
-        Assert.Equal(0, id(b).Rows.Count)
+        Assert.Equal(0, ids(b).Rows.Count)
         Dim t = Sql("select ID, " & amount.Substring(3) & " from " & table & " where " & key & " = @p0", a)
         Assert.Equal(1, t.Rows.Count)
         Assert.Equal(idA, t.Rows(0)(0))

@@ -200,7 +200,7 @@ Public Class PartnerTests
         Assert.DoesNotContain(Application.OpenForms.OfType(Of S00F_BK_KhachHang)(), Function(l) l.Visible)
     End Sub
 
-    ' Issue 10, item 4: after another window closed, F2 again finds the open record window, with no error and no
+    ' After another window closed, F2 again finds the open record window, with no error and no
     ' second window (Xvfb has no window manager, so that it comes to the front can't be seen here).
     <Fact>
     Public Sub SecondF2AfterAnotherWindowClosedActivatesTheSameRecord()

@@ -133,7 +133,7 @@ Public MustInherit Class UiTest
         Assert.Contains("Bạn có chắc muốn xoá: " & code & " ?", Messages)
     End Sub
 
-    ''' <summary>The next number of an automatic-code key, as the program's counter table holds it.</summary>
+    ''' <summary>The last number used of an automatic-code key, as the program's counter table holds it.</summary>
     Protected Shared Function Counter(key As String) As Integer
         Return CInt(Sql("select GiaTri from SYS_Counter where MaCounter = @p0", key).Rows(0)(0))
     End Function
